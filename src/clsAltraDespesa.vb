@@ -1,0 +1,224 @@
+Option Strict Off
+Option Explicit On
+''' <summary>
+''' One "other expense" item, kept in an AltraDespesa XML element with the balances booked for it.
+''' </summary>
+Public Class clsAltraDespesa
+
+    Dim mNode As System.Xml.XmlElement
+    Public Codi As String
+    Public Descripcio As String
+    Public PorcIVA As Integer
+    Public Tipus As Integer
+    Public Valor As clsSaldo
+    Public ValorIVA As clsSaldo
+    Public Pagament As clsSaldo
+    Public IVA As clsSaldo
+    Public Proveidor As clsSaldo
+
+    ''' <summary>
+    ''' Loads an existing item. Option Strict Off turns the PorcIVA and Tipus attribute strings into
+    ''' Integer here. A missing or non-numeric attribute goes to ErrorControl, and the fields after
+    ''' it stay unset.
+    ''' </summary>
+    Public Sub New(ByVal Node As System.Xml.XmlElement)
+
+        Try
+
+            mNode = Node
+
+            Codi = Node.Attributes.Item("Codi").Value
+            Descripcio = Node.Attributes.Item("Descripcio").Value
+            PorcIVA = Node.Attributes.Item("PorcIVA").Value
+            Tipus = Node.Attributes.Item("Tipus").Value
+
+            Valor = New clsSaldo(gEmpresa.GetSaldo(TipusElement.Altra, Codi, TipusValor.AltraValor))
+            ValorIVA = New clsSaldo(gEmpresa.GetSaldo(TipusElement.Altra, Codi, TipusValor.AltraValorIVA))
+            Pagament = New clsSaldo(gEmpresa.GetSaldo(TipusElement.Altra, Codi, TipusValor.AltraPagament))
+            IVA = New clsSaldo(gEmpresa.GetSaldo(TipusElement.Altra, Codi, TipusValor.AltraIVA))
+            Proveidor = New clsSaldo(gEmpresa.GetSaldo(TipusElement.Altra, Codi, TipusValor.AltraProveidor))
+
+        Catch ex As Exception
+
+            ErrorControl(ex)
+
+        End Try
+
+    End Sub
+
+    Public Sub New(ByVal NewCodi As String)
+
+        Try
+
+            Codi = NewCodi
+
+            ' The element is created detached. Save appends it to AltresDespeses the first time.
+            mNode = gEmpresa.Data.CreateElement("AltraDespesa")
+
+            Valor = New clsSaldo(TipusElement.Altra, NewCodi, 29)
+            ValorIVA = New clsSaldo(TipusElement.Altra, NewCodi, 30)
+            Pagament = New clsSaldo(TipusElement.Altra, NewCodi, 31)
+            IVA = New clsSaldo(TipusElement.Altra, NewCodi, 32)
+            Proveidor = New clsSaldo(TipusElement.Altra, NewCodi, 35)
+
+        Catch ex As Exception
+
+            ErrorControl(ex)
+
+        End Try
+
+    End Sub
+
+    Public Sub Save()
+
+        Dim attr As System.Xml.XmlAttribute
+        Dim sTotal As Decimal
+
+        Try
+
+            ' Only a fresh element has no attributes, so it is attached and given its attributes
+            ' once. Later saves just overwrite the values.
+            If mNode.Attributes.Count = 0 Then
+
+                gEmpresa.AltresDespeses.AppendChild(mNode)
+
+                attr = gEmpresa.Data.CreateAttribute("Codi")
+                mNode.Attributes.Append(attr)
+
+                attr = gEmpresa.Data.CreateAttribute("Descripcio")
+                mNode.Attributes.Append(attr)
+
+                attr = gEmpresa.Data.CreateAttribute("Tipus")
+                mNode.Attributes.Append(attr)
+
+                attr = gEmpresa.Data.CreateAttribute("PorcIVA")
+                mNode.Attributes.Append(attr)
+
+            End If
+
+            mNode.Attributes.Item("Codi").Value = Codi
+            mNode.Attributes.Item("Descripcio").Value = Descripcio
+            mNode.Attributes.Item("Tipus").Value = Tipus
+            mNode.Attributes.Item("PorcIVA").Value = PorcIVA
+
+            Dim vNom As String
+            ' Tipus values not listed below keep account "000".
+            vNom = "000"
+
+            Select Case Tipus
+
+                Case 0
+                    vNom = "623"
+                Case 2
+                    vNom = "621"
+                Case 4
+                    vNom = "628"
+                Case 6
+                    vNom = "631"
+                Case 7
+                    vNom = "631"
+                Case 8
+                    vNom = "625"
+                Case 9
+                    vNom = "629"
+                Case 10
+                    vNom = "629"
+                Case 12
+                    vNom = "607"
+                Case 13
+                    vNom = "607"
+                Case 14
+                    vNom = "607"
+                Case 15
+                    vNom = "629"
+                Case 17
+                    vNom = "627"
+                Case 18
+                    vNom = "624"
+                Case 19
+                    vNom = "629"
+
+            End Select
+
+            Valor.Compte = vNom
+            Valor.Signe = Signe.Deure
+            Valor.Save(True)
+
+            Pagament.Compte = "570"
+            Pagament.Signe = Signe.Haver
+            Pagament.SubTipus = Tipus
+            Pagament.Save(True)
+
+            ValorIVA.Compte = "000"
+            ValorIVA.Save(True)
+
+            ' With Recarrec set, the VAT goes to the same expense account as the value instead of
+            ' 472.
+            If gEmpresa.Recarrec Then
+
+                IVA.Compte = vNom
+
+            Else
+
+                IVA.Compte = "472"
+
+            End If
+
+            IVA.Signe = Signe.Deure
+            IVA.Save(True)
+
+            Dim i As Integer
+
+            ' Running supplier balance: VAT-inclusive value added minus payments, period by
+            ' period, skipping index 12. For example, ValorIVA 100 and 100 with Pagament 0 and 150
+            ' gives 100, then 50.
+            For i = 0 To gPeriodes.Length - 1
+
+                If i <> 12 Then
+
+                    sTotal = sTotal + ValorIVA.Saldos(i) - Pagament.Saldos(i)
+                    Proveidor.Saldos(i) = sTotal
+
+                End If
+
+            Next
+
+            ' Index 12 is left out of the running total and takes period 11's balance.
+            Proveidor.Saldos(12) = Proveidor.Saldos(11)
+            Proveidor.Compte = "400"
+            Proveidor.Signe = Signe.Haver
+            Proveidor.Save(False)
+
+            gEmpresa.Canvis = True
+
+        Catch ex As Exception
+
+            ErrorControl(ex)
+
+        Finally
+
+            ' MarcaInformes runs even when saving failed.
+            attr = Nothing
+
+            MarcaInformes()
+
+        End Try
+
+    End Sub
+
+    Public Sub Delete()
+
+        Valor.Delete()
+        ValorIVA.Delete()
+        Pagament.Delete()
+        IVA.Delete()
+        Proveidor.Delete()
+
+        mNode.ParentNode.RemoveChild(mNode)
+        gEmpresa.Canvis = True
+
+        MarcaInformes()
+
+    End Sub
+
+End Class
