@@ -156,6 +156,10 @@ Public Class clsEmpresa
                 .Item("IVA1").InnerText = IVA1
                 .Item("IVA2").InnerText = IVA2
                 .Item("IVA3").InnerText = IVA3
+                .Item("RE1").InnerText = RE1
+                .Item("RE2").InnerText = RE2
+                .Item("RE3").InnerText = RE3
+                .Item("IPC").InnerText = IPC
                 .Item("ParaulaClau").InnerText = ParaulaClau
                 .Item("Mode").InnerText = Mode
                 .Item("TipusEmpresa").InnerText = TipusEmpresa

@@ -24,7 +24,7 @@ Public Class clsSaldo
     End Sub
 
 
-    Friend Sub New(ByVal TElem As TipusElement, ByVal Elem As String, ByVal TValor As Integer, ByVal SubType As Integer)
+    Friend Sub New(ByVal TElem As TipusElement, ByVal Elem As String, ByVal TValor As Integer, Optional ByVal SubType As Integer = 0)
         Try
             TipusElement = TElem
             Element = Elem
@@ -50,7 +50,7 @@ Public Class clsSaldo
     ''' attribute. A missing attribute ends loading in ErrorControl and leaves the later fields
     ''' unset.
     ''' </summary>
-    Friend Sub New(ByVal Parent As System.Xml.XmlElement, ByVal SubType As Integer)
+    Friend Sub New(ByVal Parent As System.Xml.XmlElement, Optional ByVal SubType As Integer = 0)
         Dim i As Integer
         Dim Node As System.Xml.XmlElement
 

@@ -55,6 +55,8 @@ Module modMain
         Altra = 5
         RecursHuma = 6
         Consolidat = 7
+        ' A report line's consolidated values are written as Consolidat and looked up as Linia.
+        Linia = 7
         Stock = 8
     End Enum
 
@@ -326,8 +328,8 @@ TornaAobrir:
             xmlRoot.AppendChild(Child)
 
 
-            Dim Key As Byte() = myCrypt.CreateKey("ts2000")
-            Dim IV As Byte() = myCrypt.CreateIV("ts2000")
+            Dim Key As Byte() = myCrypt.CreateKey("<ENCRYPTION_PASSPHRASE>")
+            Dim IV As Byte() = myCrypt.CreateIV("<ENCRYPTION_PASSPHRASE>")
 
             ' Every section element is written even when it is empty.
             Child = xmlConfig.CreateElement("Inversions")
@@ -597,6 +599,8 @@ TornaAobrir:
     ''' </summary>
     Public Enum TipusValor
         InvValor = 0
+        ' Report lines keep their consolidated values with TipusValor 0.
+        Dolar = 0
         InvValorIVA = 1
         InvPagament = 2
         InvAmortitzacio = 5
