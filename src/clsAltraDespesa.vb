@@ -27,10 +27,10 @@ Public Class clsAltraDespesa
 
             mNode = Node
 
-            Codi = Node.Attributes.Item("Codi").Value
-            Descripcio = Node.Attributes.Item("Descripcio").Value
-            PorcIVA = Node.Attributes.Item("PorcIVA").Value
-            Tipus = Node.Attributes.Item("Tipus").Value
+            Codi = Node.Attributes("Codi").Value
+            Descripcio = Node.Attributes("Descripcio").Value
+            PorcIVA = Node.Attributes("PorcIVA").Value
+            Tipus = Node.Attributes("Tipus").Value
 
             Valor = New clsSaldo(gEmpresa.GetSaldo(TipusElement.Altra, Codi, TipusValor.AltraValor))
             ValorIVA = New clsSaldo(gEmpresa.GetSaldo(TipusElement.Altra, Codi, TipusValor.AltraValorIVA))
@@ -96,10 +96,10 @@ Public Class clsAltraDespesa
 
             End If
 
-            mNode.Attributes.Item("Codi").Value = Codi
-            mNode.Attributes.Item("Descripcio").Value = Descripcio
-            mNode.Attributes.Item("Tipus").Value = Tipus
-            mNode.Attributes.Item("PorcIVA").Value = PorcIVA
+            mNode.Attributes("Codi").Value = Codi
+            mNode.Attributes("Descripcio").Value = Descripcio
+            mNode.Attributes("Tipus").Value = Tipus
+            mNode.Attributes("PorcIVA").Value = PorcIVA
 
             Dim vNom As String
             ' Tipus values not listed below keep account "000".

@@ -27,11 +27,11 @@ Public Class clsInversio
         ' it. A missing attribute skips the remaining fields after ErrorControl.
         Try
             mNode = Node
-            Codi = Node.Attributes.Item("Codi").Value
-            Descripcio = Node.Attributes.Item("Descripcio").Value
-            Tipus = CInt(Node.Attributes.Item("Tipus").Value)
-            AnysAmortitzacio = CInt(Node.Attributes.Item("AnysAmortitzacio").Value)
-            PorcIVA = CInt(Node.Attributes.Item("PorcIVA").Value)
+            Codi = Node.Attributes("Codi").Value
+            Descripcio = Node.Attributes("Descripcio").Value
+            Tipus = CInt(Node.Attributes("Tipus").Value)
+            AnysAmortitzacio = CInt(Node.Attributes("AnysAmortitzacio").Value)
+            PorcIVA = CInt(Node.Attributes("PorcIVA").Value)
 
             Valor = New clsSaldo(gEmpresa.GetSaldo(TipusElement.Inversio, Codi, TipusValor.InvValor), Tipus)
             ValorIVA = New clsSaldo(gEmpresa.GetSaldo(TipusElement.Inversio, Codi, TipusValor.InvValorIVA), Tipus)
@@ -91,11 +91,11 @@ Public Class clsInversio
                 xAtt = gEmpresa.Data.CreateAttribute("PorcIVA")
                 mNode.Attributes.Append(xAtt)
             End If
-            mNode.Attributes.Item("Codi").Value = Codi
-            mNode.Attributes.Item("Descripcio").Value = Descripcio
-            mNode.Attributes.Item("Tipus").Value = CStr(Tipus)
-            mNode.Attributes.Item("AnysAmortitzacio").Value = CStr(AnysAmortitzacio)
-            mNode.Attributes.Item("PorcIVA").Value = CStr(PorcIVA)
+            mNode.Attributes("Codi").Value = Codi
+            mNode.Attributes("Descripcio").Value = Descripcio
+            mNode.Attributes("Tipus").Value = CStr(Tipus)
+            mNode.Attributes("AnysAmortitzacio").Value = CStr(AnysAmortitzacio)
+            mNode.Attributes("PorcIVA").Value = CStr(PorcIVA)
 
             ' Tipus picks the asset and accumulated-depreciation accounts. A value outside 0
             ' to 9 leaves both accounts as they were.

@@ -36,6 +36,14 @@ Partial Class frmMDI
         Me.mnuRealAnual = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuAjuda = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuAbout = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tlsNavegacio = New System.Windows.Forms.ToolStrip()
+        Me.btnInversions = New System.Windows.Forms.ToolStripButton()
+        Me.btnRecursosFinancers = New System.Windows.Forms.ToolStripButton()
+        Me.btnCompres = New System.Windows.Forms.ToolStripButton()
+        Me.btnVendes = New System.Windows.Forms.ToolStripButton()
+        Me.btnAltresDespeses = New System.Windows.Forms.ToolStripButton()
+        Me.btnRecursosHumans = New System.Windows.Forms.ToolStripButton()
+        Me.btnStocks = New System.Windows.Forms.ToolStripButton()
         Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
         Me.lblCompany = New System.Windows.Forms.ToolStripStatusLabel()
         Me.pnlLlista = New System.Windows.Forms.Panel()
@@ -87,6 +95,40 @@ Partial Class frmMDI
         Me.mnuAbout.Image = My.Resources.Resources.About
         Me.mnuAbout.Text = "&Quant a..."
         '
+        'tlsNavegacio
+        '
+        Me.tlsNavegacio.ImageScalingSize = New System.Drawing.Size(24, 24)
+        Me.tlsNavegacio.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.btnInversions, Me.btnRecursosFinancers, Me.btnCompres, Me.btnVendes, Me.btnAltresDespeses, Me.btnRecursosHumans, Me.btnStocks})
+        Me.tlsNavegacio.Name = "tlsNavegacio"
+        Me.btnInversions.Image = My.Resources.Resources._21_24x24
+        Me.btnInversions.Tag = "Inversions"
+        Me.btnInversions.Text = "Inversions"
+        Me.btnInversions.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        Me.btnRecursosFinancers.Image = My.Resources.Resources._03_24x24
+        Me.btnRecursosFinancers.Tag = "RecursosFinancers"
+        Me.btnRecursosFinancers.Text = "Recursos financers"
+        Me.btnRecursosFinancers.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        Me.btnCompres.Image = My.Resources.Resources._09_24x24
+        Me.btnCompres.Tag = "Compres"
+        Me.btnCompres.Text = "Compres"
+        Me.btnCompres.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        Me.btnVendes.Image = My.Resources.Resources._06_24x24
+        Me.btnVendes.Tag = "Vendes"
+        Me.btnVendes.Text = "Vendes"
+        Me.btnVendes.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        Me.btnAltresDespeses.Image = My.Resources.Resources._08_24x24
+        Me.btnAltresDespeses.Tag = "AltresDespeses"
+        Me.btnAltresDespeses.Text = "Altres despeses"
+        Me.btnAltresDespeses.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        Me.btnRecursosHumans.Image = My.Resources.Resources._36_24x24
+        Me.btnRecursosHumans.Tag = "RecursosHumans"
+        Me.btnRecursosHumans.Text = "Recursos humans"
+        Me.btnRecursosHumans.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        Me.btnStocks.Image = My.Resources.Resources._02_24x24
+        Me.btnStocks.Tag = "Stocks"
+        Me.btnStocks.Text = "Stocks"
+        Me.btnStocks.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        '
         'StatusStrip1
         '
         Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.lblCompany})
@@ -105,6 +147,7 @@ Partial Class frmMDI
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(1000, 650)
         Me.Controls.Add(Me.pnlLlista)
+        Me.Controls.Add(Me.tlsNavegacio)
         Me.Controls.Add(Me.StatusStrip1)
         Me.Controls.Add(Me.MenuStrip1)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
@@ -138,6 +181,14 @@ Partial Class frmMDI
     Friend WithEvents mnuRealAnual As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuAjuda As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuAbout As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tlsNavegacio As System.Windows.Forms.ToolStrip
+    Friend WithEvents btnInversions As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnRecursosFinancers As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnCompres As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnVendes As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnAltresDespeses As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnRecursosHumans As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnStocks As System.Windows.Forms.ToolStripButton
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
     Friend WithEvents lblCompany As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents pnlLlista As System.Windows.Forms.Panel

@@ -59,6 +59,10 @@ Public Class frmMDI
     ''' </summary>
     Public Sub OpenItem(ByVal Key As String)
         Dim View As Control = Nothing
+        Select Case Key
+            Case "Inversions", "RecursosFinancers", "Compres", "Vendes", "AltresDespeses", "RecursosHumans"
+                View = New ctlLlista(Key)
+        End Select
         Do While pnlLlista.Controls.Count > 0
             pnlLlista.Controls(0).Dispose()
         Loop
@@ -66,6 +70,21 @@ Public Class frmMDI
         View.Name = Key
         View.Dock = DockStyle.Fill
         pnlLlista.Controls.Add(View)
+    End Sub
+
+    ''' <summary>
+    ''' Each navigation button's Tag is the key of its view; Stocks is one record, edited in its
+    ''' own dialog.
+    ''' </summary>
+    Private Sub Navegacio_ItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles tlsNavegacio.ItemClicked
+        If gEmpresa Is Nothing Then Exit Sub
+        If e.ClickedItem Is btnStocks Then
+            Dim frm As New frmStocks
+            frm.ShowDialog()
+            frm.Dispose()
+        Else
+            OpenItem(CStr(e.ClickedItem.Tag))
+        End If
     End Sub
 
     Public Sub mnuNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNew.Click

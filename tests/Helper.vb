@@ -31,15 +31,17 @@ Module Helper
     End Function
 
     ''' <summary>
-    ''' Runs Accio while a modal dialog is open: a timer hands each visible form of type T to Respon,
-    ''' which answers it.
+    ''' Runs Accio while modal dialogs open: a timer hands each visible form of type T, once, to
+    ''' Respon, which answers it. Respon runs after the tick, so a dialog that it opens is answered
+    ''' in turn.
     ''' </summary>
     Sub AmbDialeg(Of T As Form)(ByVal Respon As Action(Of T), ByVal Accio As Action)
         Dim Rellotge As New Timer With {.Interval = 100}
+        Dim Respostes As New HashSet(Of Form)
         AddHandler Rellotge.Tick,
             Sub()
                 For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                    If TypeOf f Is T AndAlso f.Visible Then Respon(CType(f, T))
+                    If TypeOf f Is T AndAlso f.Visible AndAlso Respostes.Add(f) Then f.BeginInvoke(Sub() Respon(CType(f, T)))
                 Next
             End Sub
         Rellotge.Start()
@@ -48,5 +50,14 @@ Module Helper
         Finally
             Rellotge.Dispose()
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Answers a message box by clicking the button with the given text.
+    ''' </summary>
+    Sub Prem(ByVal Caixa As Form, ByVal Boto As String)
+        For Each c As Control In Caixa.Controls
+            If TypeOf c Is Button AndAlso c.Text.Replace("&", "") = Boto Then CType(c, Button).PerformClick()
+        Next
     End Sub
 End Module
