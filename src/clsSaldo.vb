@@ -23,6 +23,15 @@ Public Class clsSaldo
     Friend Sub New()
     End Sub
 
+    ''' <summary>
+    ''' The reports read a line's values as Valors("saldos", Periode).
+    ''' </summary>
+    Default Public ReadOnly Property Item(ByVal Nom As String, ByVal Periode As Integer) As Decimal
+        Get
+            Return Saldos(Periode)
+        End Get
+    End Property
+
 
     Friend Sub New(ByVal TElem As TipusElement, ByVal Elem As String, ByVal TValor As Integer, Optional ByVal SubType As Integer = 0)
         Try

@@ -44,6 +44,11 @@ Partial Class frmMDI
         Me.btnAltresDespeses = New System.Windows.Forms.ToolStripButton()
         Me.btnRecursosHumans = New System.Windows.Forms.ToolStripButton()
         Me.btnStocks = New System.Windows.Forms.ToolStripButton()
+        Me.tlsSep1 = New System.Windows.Forms.ToolStripSeparator()
+        Me.btnPlaTresoreria = New System.Windows.Forms.ToolStripButton()
+        Me.btnPiG = New System.Windows.Forms.ToolStripButton()
+        Me.btnBalanc = New System.Windows.Forms.ToolStripButton()
+        Me.btnRatis = New System.Windows.Forms.ToolStripButton()
         Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
         Me.lblCompany = New System.Windows.Forms.ToolStripStatusLabel()
         Me.pnlLlista = New System.Windows.Forms.Panel()
@@ -98,7 +103,8 @@ Partial Class frmMDI
         'tlsNavegacio
         '
         Me.tlsNavegacio.ImageScalingSize = New System.Drawing.Size(24, 24)
-        Me.tlsNavegacio.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.btnInversions, Me.btnRecursosFinancers, Me.btnCompres, Me.btnVendes, Me.btnAltresDespeses, Me.btnRecursosHumans, Me.btnStocks})
+        Me.tlsNavegacio.LayoutStyle = System.Windows.Forms.ToolStripLayoutStyle.Flow
+        Me.tlsNavegacio.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.btnInversions, Me.btnRecursosFinancers, Me.btnCompres, Me.btnVendes, Me.btnAltresDespeses, Me.btnRecursosHumans, Me.btnStocks, Me.tlsSep1, Me.btnPlaTresoreria, Me.btnPiG, Me.btnBalanc, Me.btnRatis})
         Me.tlsNavegacio.Name = "tlsNavegacio"
         Me.btnInversions.Image = My.Resources.Resources._21_24x24
         Me.btnInversions.Tag = "Inversions"
@@ -128,6 +134,22 @@ Partial Class frmMDI
         Me.btnStocks.Tag = "Stocks"
         Me.btnStocks.Text = "Stocks"
         Me.btnStocks.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        Me.btnPlaTresoreria.Image = My.Resources.Resources._14_24x24
+        Me.btnPlaTresoreria.Tag = "PlaTresoreria"
+        Me.btnPlaTresoreria.Text = "Pla de tresoreria"
+        Me.btnPlaTresoreria.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        Me.btnPiG.Image = My.Resources.Resources._20_24x24
+        Me.btnPiG.Tag = "PiG"
+        Me.btnPiG.Text = "Pèrdues i guanys"
+        Me.btnPiG.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        Me.btnBalanc.Image = My.Resources.Resources._57_24x24
+        Me.btnBalanc.Tag = "Balanc"
+        Me.btnBalanc.Text = "Balanç de situació"
+        Me.btnBalanc.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        Me.btnRatis.Image = My.Resources.Resources._58_24x24
+        Me.btnRatis.Tag = "Ratis"
+        Me.btnRatis.Text = "Ràtios"
+        Me.btnRatis.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         '
         'StatusStrip1
         '
@@ -189,6 +211,11 @@ Partial Class frmMDI
     Friend WithEvents btnAltresDespeses As System.Windows.Forms.ToolStripButton
     Friend WithEvents btnRecursosHumans As System.Windows.Forms.ToolStripButton
     Friend WithEvents btnStocks As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tlsSep1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnPlaTresoreria As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnPiG As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnBalanc As System.Windows.Forms.ToolStripButton
+    Friend WithEvents btnRatis As System.Windows.Forms.ToolStripButton
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
     Friend WithEvents lblCompany As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents pnlLlista As System.Windows.Forms.Panel

@@ -62,6 +62,8 @@ Public Class frmMDI
         Select Case Key
             Case "Inversions", "RecursosFinancers", "Compres", "Vendes", "AltresDespeses", "RecursosHumans"
                 View = New ctlLlista(Key)
+            Case "PlaTresoreria", "PiG", "Balanc", "Ratis"
+                View = New ctlInforme(Key)
         End Select
         Do While pnlLlista.Controls.Count > 0
             pnlLlista.Controls(0).Dispose()
@@ -83,7 +85,7 @@ Public Class frmMDI
             frm.ShowDialog()
             frm.Dispose()
         Else
-            OpenItem(CStr(e.ClickedItem.Tag))
+            If e.ClickedItem.Tag IsNot Nothing Then OpenItem(CStr(e.ClickedItem.Tag))
         End If
     End Sub
 
