@@ -23,6 +23,7 @@ Partial Class frmMDI
         Me.mnuNew = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuOpen = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSave = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuPrint = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuSep1 = New System.Windows.Forms.ToolStripSeparator()
         Me.mnuExit = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuEmpresa = New System.Windows.Forms.ToolStripMenuItem()
@@ -49,6 +50,8 @@ Partial Class frmMDI
         Me.btnPiG = New System.Windows.Forms.ToolStripButton()
         Me.btnBalanc = New System.Windows.Forms.ToolStripButton()
         Me.btnRatis = New System.Windows.Forms.ToolStripButton()
+        Me.tlsSep2 = New System.Windows.Forms.ToolStripSeparator()
+        Me.btnImprimir = New System.Windows.Forms.ToolStripButton()
         Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
         Me.lblCompany = New System.Windows.Forms.ToolStripStatusLabel()
         Me.pnlLlista = New System.Windows.Forms.Panel()
@@ -63,7 +66,7 @@ Partial Class frmMDI
         '
         'mnuFitxer
         '
-        Me.mnuFitxer.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuNew, Me.mnuOpen, Me.mnuSave, Me.mnuSep1, Me.mnuExit})
+        Me.mnuFitxer.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuNew, Me.mnuOpen, Me.mnuSave, Me.mnuPrint, Me.mnuSep1, Me.mnuExit})
         Me.mnuFitxer.Text = "&Fitxer"
         Me.mnuNew.Image = My.Resources.Resources.novaempresa
         Me.mnuNew.Text = "&Nova empresa..."
@@ -72,6 +75,9 @@ Partial Class frmMDI
         Me.mnuSave.Image = My.Resources.Resources.saveHS
         Me.mnuSave.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.S), System.Windows.Forms.Keys)
         Me.mnuSave.Text = "&Desar"
+        Me.mnuPrint.Image = My.Resources.Resources.printer
+        Me.mnuPrint.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.P), System.Windows.Forms.Keys)
+        Me.mnuPrint.Text = "&Imprimir..."
         Me.mnuExit.Text = "&Sortir"
         '
         'mnuEmpresa
@@ -104,7 +110,7 @@ Partial Class frmMDI
         '
         Me.tlsNavegacio.ImageScalingSize = New System.Drawing.Size(24, 24)
         Me.tlsNavegacio.LayoutStyle = System.Windows.Forms.ToolStripLayoutStyle.Flow
-        Me.tlsNavegacio.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.btnInversions, Me.btnRecursosFinancers, Me.btnCompres, Me.btnVendes, Me.btnAltresDespeses, Me.btnRecursosHumans, Me.btnStocks, Me.tlsSep1, Me.btnPlaTresoreria, Me.btnPiG, Me.btnBalanc, Me.btnRatis})
+        Me.tlsNavegacio.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.btnInversions, Me.btnRecursosFinancers, Me.btnCompres, Me.btnVendes, Me.btnAltresDespeses, Me.btnRecursosHumans, Me.btnStocks, Me.tlsSep1, Me.btnPlaTresoreria, Me.btnPiG, Me.btnBalanc, Me.btnRatis, Me.tlsSep2, Me.btnImprimir})
         Me.tlsNavegacio.Name = "tlsNavegacio"
         Me.btnInversions.Image = My.Resources.Resources._21_24x24
         Me.btnInversions.Tag = "Inversions"
@@ -150,6 +156,9 @@ Partial Class frmMDI
         Me.btnRatis.Tag = "Ratis"
         Me.btnRatis.Text = "Ràtios"
         Me.btnRatis.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        Me.btnImprimir.Image = My.Resources.Resources.printer_24
+        Me.btnImprimir.Text = "Imprimir"
+        Me.btnImprimir.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         '
         'StatusStrip1
         '
@@ -190,6 +199,7 @@ Partial Class frmMDI
     Friend WithEvents mnuNew As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuOpen As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSave As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPrint As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSep1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents mnuExit As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuEmpresa As System.Windows.Forms.ToolStripMenuItem
@@ -216,6 +226,8 @@ Partial Class frmMDI
     Friend WithEvents btnPiG As System.Windows.Forms.ToolStripButton
     Friend WithEvents btnBalanc As System.Windows.Forms.ToolStripButton
     Friend WithEvents btnRatis As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tlsSep2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnImprimir As System.Windows.Forms.ToolStripButton
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
     Friend WithEvents lblCompany As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents pnlLlista As System.Windows.Forms.Panel

@@ -105,6 +105,32 @@ Public Class frmMDI
         If gEmpresa IsNot Nothing Then gEmpresa.Save(VistaActual)
     End Sub
 
+    ''' <summary>
+    ''' Prints the open view after the print dialog; a report is evaluated first, as its view does.
+    ''' </summary>
+    Private Sub mnuPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrint.Click, btnImprimir.Click
+        If gEmpresa Is Nothing OrElse VistaActual = "" Then Exit Sub
+        Dim Impressio As New clsPrint
+        If Not Impressio.Config() Then Exit Sub
+        Select Case VistaActual
+            Case "Inversions" : Impressio.PrintInversions(False)
+            Case "RecursosFinancers" : Impressio.PrintRecursosFinancers(False)
+            Case "Compres" : Impressio.PrintCompres(False)
+            Case "Vendes" : Impressio.PrintVendes(False)
+            Case "AltresDespeses" : Impressio.PrintDespeses(False)
+            Case "RecursosHumans" : Impressio.PrintRecursosHumans(False)
+            Case Else
+                Dim AltText As Boolean = CType(pnlLlista.Controls(0), ctlInforme).AltText
+                Dim Linies As Collection = ctlInforme.Informe(VistaActual).Linies
+                Select Case VistaActual
+                    Case "PlaTresoreria" : Impressio.PrintPla(Linies, AltText)
+                    Case "PiG" : Impressio.PrintPiG(Linies, AltText)
+                    Case "Balanc" : Impressio.PrintBalanc(Linies, AltText)
+                    Case "Ratis" : Impressio.PrintRatis(Linies, AltText)
+                End Select
+        End Select
+    End Sub
+
     Private Sub mnuDadesGenerals_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDadesGenerals.Click
         If gEmpresa Is Nothing Then Exit Sub
         Dim frm As New frmDadesGenerals
