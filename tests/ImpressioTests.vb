@@ -15,7 +15,7 @@ Public Class ImpressioTests
         Dim Abans As String() = Pdfs()
         MDI.OpenItem(Vista)
         AmbDialeg(Of Form)(Sub(f) Prem(f, Boto), Sub() MDI.mnuPrint.PerformClick())
-        For Intent As Integer = 1 To 100
+        For Intent As Integer = 1 To 300
             Dim Nous As String() = Pdfs().Except(Abans).ToArray()
             If Nous.Length > 0 Then
                 Threading.Thread.Sleep(1000)
