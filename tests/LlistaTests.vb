@@ -97,6 +97,26 @@ Public Class LlistaTests
     End Sub
 
     <Fact>
+    Sub ModifyOpensTheFormOfTheElementsTypeAndSavesTheEdit()
+        NovaEmpresa()
+        Dim Capital As New clsRecursFinancer(Guid.NewGuid.ToString, 0)
+        Capital.Descripcio = "Capital" : Capital.Cobrament.Saldos(0) = 3000 : Capital.ValorEntrada.Saldos(0) = 3000
+        Capital.Save()
+        MDI.OpenItem("RecursosFinancers")
+        Vista.FlexGrid.CurrentCell = Vista.FlexGrid.Rows(0).Cells(0)
+        AmbDialeg(Of frmRecFin01)(
+            Sub(f)
+                f.txtDescripcio.Text = "Capital social"
+                f.btnSave.PerformClick()
+            End Sub,
+            Sub() Vista.btnModificar.PerformClick())
+
+        Assert.Equal("Capital social", Cella(0, "Descripcio"))
+        Assert.Equal("3.000,00", Cella(0, "P0"))
+        Assert.Equal(1, gEmpresa.RecursosFinancers.ChildNodes.Count)
+    End Sub
+
+    <Fact>
     Sub DeleteAsksThenRemovesThePurchaseAndItsLinkedSale()
         NovaEmpresa()
         Dim Compra As New clsCompra(Guid.NewGuid.ToString)
