@@ -129,7 +129,7 @@ Public Class clsCompra
     End Sub
 
     ''' <summary>
-    ''' Writes the linked sale: the purchase value plus MargeVenda per cent in the purchase's period,
+    ''' Writes the linked sale: the purchase value times the coefficient MargeVenda in the purchase's period,
     ''' collected in NumRebuts equal instalments, the first MesosPrimer months after the sale and
     ''' each next one MesosResta months later. Instalments past the last period are dropped.
     ''' </summary>
@@ -157,7 +157,7 @@ Public Class clsCompra
             If Periode <> 12 AndAlso Valor.Saldos(Periode) <> 0 Then Exit For
         Next
         If Periode < gPeriodes.Length Then
-            Venda.Valor.Saldos(Periode) = Math.Round(Valor.Saldos(Periode) * (1 + MargeVenda / 100), 2)
+            Venda.Valor.Saldos(Periode) = Math.Round(Valor.Saldos(Periode) * MargeVenda, 2)
             Venda.ValorIVA.Saldos(Periode) = Math.Round(Venda.Valor.Saldos(Periode) * (1 + gEmpresa.GetIVA(PorcIVA) / 100), 2)
             Venda.IVA.Saldos(Periode) = Venda.ValorIVA.Saldos(Periode) - Venda.Valor.Saldos(Periode)
 

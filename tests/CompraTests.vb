@@ -6,7 +6,7 @@ Public Class CompraTests
         Dim Compra As New clsCompra(Guid.NewGuid.ToString)
         Compra.Descripcio = "Farina"
         Compra.PorcIVA = 1
-        Compra.MargeVenda = 50
+        Compra.MargeVenda = 1.5D
         Compra.Valor.Saldos(2) = 1000
         Compra.ValorIVA.Saldos(2) = 1180
         Compra.IVA.Saldos(2) = 180
@@ -14,7 +14,7 @@ Public Class CompraTests
         Compra.Save(2, 1, 1)
 
         Dim Desada As New clsCompra(CType(gEmpresa.Compres.FirstChild, XmlElement))
-        Assert.Equal(50D, Desada.MargeVenda)
+        Assert.Equal(1.5D, Desada.MargeVenda)
         Assert.Equal(New Decimal() {0, 0, 1180, 0}, Desada.Proveidor.Saldos.Take(4).ToArray())
         Assert.Equal(1000D, gEmpresa.GetTotalSaldo(TipusElement.Compra, Compra.Codi, TipusValor.CompraValor))
 
@@ -24,6 +24,12 @@ Public Class CompraTests
         Assert.Equal(1, Venda.PorcIVA)
         Assert.Equal(885D, Venda.Cobrament.Saldos(3))
         Assert.Equal(885D, Venda.Cobrament.Saldos(4))
+
+        ' Saving the purchase again moves its one linked sale.
+        Desada.Valor.Saldos(2) = 2000
+        Desada.Save(2, 1, 1)
+        Assert.Equal(1, gEmpresa.Vendes.ChildNodes.Count)
+        Assert.Equal(3000D, gEmpresa.GetVendaDeCompra(Compra.Codi).Valor.Saldos(2))
 
         Desada.Delete()
         Assert.Equal(0, gEmpresa.Vendes.ChildNodes.Count)
@@ -35,7 +41,7 @@ Public Class CompraTests
         NovaEmpresa()
         Dim Compra As New clsCompra(Guid.NewGuid.ToString)
         Compra.Descripcio = "Forn"
-        Compra.MargeVenda = 10
+        Compra.MargeVenda = 1.1D
         Compra.Valor.Saldos(16) = 300
         Compra.Save(3, 0, 12)
 

@@ -121,7 +121,7 @@ Public Class LlistaTests
         NovaEmpresa()
         Dim Compra As New clsCompra(Guid.NewGuid.ToString)
         Compra.Descripcio = "Farina"
-        Compra.MargeVenda = 20
+        Compra.MargeVenda = 1.2D
         Compra.Valor.Saldos(0) = 100
         Compra.Save(1, 0, 0)
         MDI.OpenItem("Vendes")
