@@ -157,8 +157,8 @@ Public Class clsPlaTresoreria
 
     ' Donat un periode retornem la suma dels saldos de ja sigui IVA soportado o repercutit
     ' del periode fins l'actualitat. Si ja hi ha esta declarat no es tindrà en compte
-    Private Function GetPagamentIVA(ByVal Periode As Integer) As Decimal
-        Dim Dada As Decimal, PeriodeIni As Integer, Periodefi As Integer
+    Private Function GetPagamentIVA(ByVal Periode As Integer, Optional ByVal Net As Boolean = False) As Decimal
+        Dim Dada As Decimal, PeriodeIni As Integer, Periodefi As Integer, Anterior As Integer
         Dim lPeriode As Integer
         Dim Comptes As Xml.XmlNodeList, Node As Xml.XmlElement
 
@@ -168,7 +168,7 @@ Public Class clsPlaTresoreria
 
             ' Quarterly settlements: 3, 6 and 9 pay the three periods before them, and 13 pays 9
             ' to 11. From 14 to 17 each pays only the period before it. Any other period returns
-            ' 0.
+            ' 0. Anterior is the settlement before, whose credit is deducted here.
             Select Case Periode
                 Case 3
                     PeriodeIni = 0
@@ -176,27 +176,34 @@ Public Class clsPlaTresoreria
                 Case 6
                     PeriodeIni = 3
                     Periodefi = 5
+                    Anterior = 3
                 Case 9
                     PeriodeIni = 6
                     Periodefi = 8
+                    Anterior = 6
                 Case 12
                     PeriodeIni = 0
                     Periodefi = 8
                 Case 13
                     PeriodeIni = 9
                     Periodefi = 11
+                    Anterior = 9
                 Case 14
                     PeriodeIni = 13
                     Periodefi = 13
+                    Anterior = 13
                 Case 15
                     PeriodeIni = 14
                     Periodefi = 14
+                    Anterior = 14
                 Case 16
                     PeriodeIni = 15
                     Periodefi = 15
+                    Anterior = 15
                 Case 17
                     PeriodeIni = 16
                     Periodefi = 16
+                    Anterior = 16
                 Case Else
                     Exit Function
             End Select
@@ -221,8 +228,10 @@ Public Class clsPlaTresoreria
                 Node = Node.NextSibling
             Loop
 
-            ' Only net VAT to pay (477 minus 472) counts. A refund position gives 0.
-            If Dada < 0 Then Dada = 0
+            ' Net VAT is 477 minus 472, less the credit left by the settlement before. A credit
+            ' pays 0 and is carried to the next settlement; Net returns it unpaid.
+            If Anterior > 0 Then Dada += Math.Min(0, GetPagamentIVA(Anterior, True))
+            If Dada < 0 And Not Net Then Dada = 0
 
         Catch ex As Exception
             ErrorControl(ex)

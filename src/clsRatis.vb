@@ -48,8 +48,8 @@ Public Class clsRatis
                     Saldo = (PiG.Linies("L1").valors("saldos", Periode) + _
                             PiG.Linies("L5").valors("saldos", Periode) - _
                             PiG.Linies("L2").valors("saldos", Periode) - _
-                            PiG.Linies("L3").valors("saldos", Periode) - _
-                            PiG.Linies("L4").valors("saldos", Periode) - _
+                            PiG.Linies("L3").valors("saldos", Periode) + _
+                            PiG.Linies("L4").valors("saldos", Periode) + _
                             PiG.Linies("L7").valors("saldos", Periode)) / _
                             (PiG.Linies("L6").valors("saldos", Periode) * -1)
                 End If

@@ -27,7 +27,7 @@ Public Class InformeTests
         Next
         ' Next year's part of the loan moves out of the long-term debt.
         Assert.Equal(7200D, Valor("Balanc", "L49", 12))
-        Assert.Equal(2400D, Valor("Balanc", "L60", 12))
+        Assert.Equal(2400D, Valor("Balanc", "L59", 12))
         ' Accumulated profits move to Romanent (L34); losses stay in L35.
         Assert.Equal(825D, Valor("PiG", "L28", 12))
         Assert.Equal(825D, Valor("Balanc", "L34", 13))
@@ -99,18 +99,75 @@ Public Class InformeTests
     End Sub
 
     <Fact>
-    Sub VatIsSettledQuarterlyAndOnlyWhenPayable()
+    Sub VatCreditIsCarriedToTheNextSettlements()
         NovaEmpresa()
+        MDI.mnuAvancat.PerformClick()
         Venda(1, 1000, 1)
         Compra(2, 200, 2)
         Venda(4, 1000, 4)
         Compra(5, 2000, 5)
-        Venda(10, 500, 10)
+        Venda(10, 1500, 10)
+        Compra(13, 1000, 13)
+        Venda(14, 2000, 14)
         Assert.Equal(144D, Valor("PlaTresoreria", "L18", 3))
         Assert.Equal(0D, Valor("PlaTresoreria", "L18", 6))
         Assert.Equal(0D, Valor("PlaTresoreria", "L18", 9))
-        Assert.Equal(90D, Valor("PlaTresoreria", "L18", 13))
         Assert.Equal(144D, Valor("PlaTresoreria", "L18", 12))
+        ' 270 of the fourth quarter less the 180 credit of the second.
+        Assert.Equal(90D, Valor("PlaTresoreria", "L18", 13))
+        ' The second year's credit of 180 is deducted from the third year's 360.
+        Assert.Equal(0D, Valor("PlaTresoreria", "L18", 14))
+        Assert.Equal(180D, Valor("PlaTresoreria", "L18", 15))
+    End Sub
+
+    ''' <summary>
+    ''' A first plan in Previsió 6 anys, from Gener: an investment paid in January, the owners'
+    ''' capital, a loan entered in its form, two sales, a purchase, a rent and a self-employed
+    ''' worker. The first quarter ends with a VAT credit of 1.620,00.
+    ''' </summary>
+    <Fact>
+    Sub NewBusinessPlanBalancesAndGetsItsRatios()
+        NovaEmpresa()
+        MDI.mnuAvancat.PerformClick()
+        Dim Inversio As New clsInversio(Guid.NewGuid.ToString)
+        Inversio.Descripcio = "Maquinària" : Inversio.PorcIVA = 1 : Inversio.AnysAmortitzacio = 5
+        Inversio.Valor.Saldos(0) = 12000 : Inversio.ValorIVA.Saldos(0) = 14160 : Inversio.IVA.Saldos(0) = 2160 : Inversio.Pagament.Saldos(0) = 14160
+        ' The worker's pay and quota rise by the company's IPC (3 %) each later year.
+        Dim Autonom As New clsRecursHuma(Guid.NewGuid.ToString)
+        Autonom.Descripcio = "Autònom" : Autonom.Sou = 1000 : Autonom.QuotaSS = 300
+        For p As Integer = 0 To 17
+            Inversio.Amortitzacio.Saldos(p) = If(p = 0 Or p = 12, 0, If(p < 12 Or p = 17, 200, 2400))
+            Dim Factor As Decimal = If(p < 12, 1D / 12, If(p > 12, CDec(Math.Pow(1.03, p - 12)), 0D))
+            Autonom.SouBrut.Saldos(p) = Math.Round(12000 * Factor, 2) : Autonom.SeguretatSocial.Saldos(p) = Math.Round(3600 * Factor, 2)
+            Autonom.PagamentSeguretatSocial.Saldos(p) = Autonom.SeguretatSocial.Saldos(p)
+            Autonom.Pagament.Saldos(p) = Autonom.SouBrut.Saldos(p) + Autonom.SeguretatSocial.Saldos(p)
+        Next
+        Inversio.Save()
+        Autonom.Save()
+        Dim Capital As New clsRecursFinancer(Guid.NewGuid.ToString, 0)
+        Capital.Descripcio = "Capital" : Capital.Cobrament.Saldos(0) = 25000 : Capital.ValorEntrada.Saldos(0) = 25000
+        Capital.Save()
+        AmbDialeg(Of frmRecFin3)(
+            Sub(f)
+                f.txtDescripcio.Text = "Préstec" : f.txtValor.Text = "12000" : f.txtInteres.Text = "12" : f.txtAnys.Text = "2"
+                f.btnSave.PerformClick()
+            End Sub,
+            Sub() Call New frmRecFin3().ShowDialog())
+        Venda(1, 10000, 2)
+        Venda(10, 20000, 13)
+        Compra(1, 6000, 3)
+        Lloguer(2, 1000)
+
+        Assert.Equal(1980D, Valor("PlaTresoreria", "L18", 13))
+        For p As Integer = 12 To 17
+            Assert.Equal(Valor("Balanc", "L23", p), Valor("Balanc", "L71", p))
+        Next
+        Assert.Equal(9706.72D, Valor("Balanc", "L23", 13))
+        Assert.Equal(18858.46D, Valor("Ratis", "L16", 12))
+        Assert.Equal(3.03D, Math.Round(Valor("Ratis", "L10", 12), 2))
+        Assert.NotEqual(0D, Valor("Ratis", "L13", 12))
+        Assert.Equal(23500D, Valor("Ratis", "L45", 12))
+        Assert.Equal(1.47D, Math.Round(Valor("Ratis", "L4", 12), 2))
     End Sub
 
     <Fact>
