@@ -49,7 +49,7 @@ Public Class clsPrint
     ''' </summary>
     Private LiniesInforme As Collection
     ''' <summary>
-    ''' When True, Balanç and PiG print Text2 instead of Text.
+    ''' When True, the reports print Text2 instead of Text.
     ''' </summary>
     Private AlternativeText As Boolean
     Private Months As Boolean
@@ -72,6 +72,9 @@ Public Class clsPrint
             .Document = Printer
             Resposta = .ShowDialog
         End With
+        ' Mono takes PageBounds from the paper alone, so the landscape page is given as an A4 sheet
+        ' in landscape shape (1169 x 827 hundredths of an inch).
+        Printer.DefaultPageSettings.PaperSize = New PaperSize("A4", 1169, 827)
         If Resposta = DialogResult.OK Then
             Config = True
             Windows.Forms.Application.DoEvents()
@@ -196,6 +199,10 @@ Public Class clsPrint
         'Afegeix una pàgina
         mintPage += 1
         g = e.Graphics
+        ' Every page passes here first. Mono draws text in points but shapes in hundredths of an
+        ' inch; a unit of 0.72 points is a hundredth of an inch for both.
+        g.PageUnit = GraphicsUnit.Point
+        g.ScaleTransform(0.72, 0.72)
         'Impressió del títol
         g.SmoothingMode = SmoothingMode.HighQuality
         g.FillRectangle(Brushes.LightGray, 20, 5, e.PageBounds.Width - 45, 50)
@@ -1388,7 +1395,11 @@ Public Class clsPrint
                     End Select
 
                     If Color IsNot Nothing Then .FillRectangle(Color, 20, m + Interline - 2, e.PageBounds.Width - 60, 16)
-                    e.Graphics.DrawString(Linia.Text, Font, Brushes.Black, 25, m + Interline)
+                    If AlternativeText Then
+                        e.Graphics.DrawString(Linia.Text2, Font, Brushes.Black, 25, m + Interline)
+                    Else
+                        e.Graphics.DrawString(Linia.Text, Font, Brushes.Black, 25, m + Interline)
+                    End If
 
                     For i = PrimerPeriode To UltimPeriode
                         If (PrimerPeriode = 0) And (i > 11) Then
@@ -1477,7 +1488,7 @@ Public Class clsPrint
                     ' cells holds the wrapped lines of this row's label and is reset for every
                     ' row.
                     ReDim cells(0)
-                    cells(0) = Linia.Text
+                    cells(0) = IIf(AlternativeText, Linia.Text2, Linia.Text)
                     ' Labels over 60 characters are broken at the first space at index 59 or
                     ' later, or at the last space when none follows. The loop then repeats on the
                     ' remainder.

@@ -8,12 +8,14 @@ Public Class ImpressioTests
     End Function
 
     ''' <summary>
-    ''' Opens the view, prints it from the main window answering the print dialog with Boto, and
+    ''' Opens the view, with its alternative labels when Alternatiu is set, prints it from the main
+    ''' window answering the print dialog with Boto, and
     ''' returns the text of the PDF that CUPS-PDF writes, or "" when none comes.
     ''' </summary>
-    Private Function Imprimeix(ByVal Vista As String, Optional ByVal Boto As String = "OK") As String
+    Private Function Imprimeix(ByVal Vista As String, Optional ByVal Boto As String = "OK", Optional ByVal Alternatiu As Boolean = False) As String
         Dim Abans As String() = Pdfs()
         MDI.OpenItem(Vista)
+        If Alternatiu Then CType(MDI.pnlLlista.Controls(0), ctlInforme).btnTextAlternatiu.PerformClick()
         AmbDialeg(Of Form)(Sub(f) Prem(f, Boto), Sub() MDI.mnuPrint.PerformClick())
         For Intent As Integer = 1 To 300
             Dim Nous As String() = Pdfs().Except(Abans).ToArray()
@@ -30,24 +32,39 @@ Public Class ImpressioTests
         Return ""
     End Function
 
+    ''' <summary>
+    ''' Each view, printed in both forecast modes, keeps the page header's date and page number and
+    ''' the row Fila whole, up to the view's last period column. The Pla de tresoreria in six years
+    ''' is printed with its alternative labels.
+    ''' </summary>
     <Theory>
-    <InlineData("Inversions", "Inversions", "Forn", "11.800,00")>
-    <InlineData("RecursosFinancers", "Recursos financers", "Préstec", "12.000,00")>
-    <InlineData("Compres", "Compres", "Compra", "1.180,00")>
-    <InlineData("Vendes", "Vendes", "Venda", "23.600,00")>
-    <InlineData("AltresDespeses", "Altres despeses", "Lloguer", "590,00")>
-    <InlineData("RecursosHumans", "Recursos humans", "Forner", "1.000,00")>
-    <InlineData("PlaTresoreria", "Pla de Tresoreria", "SALDO DE TRESORERIA", "22.000,00")>
-    <InlineData("PiG", "Pèrdues i Guanys", "1. Import net de la xifra de negocis", "20.000,00")>
-    <InlineData("Balanc", "Balanç de situació", "TOTAL ACTIU", "8.800,00")>
-    <InlineData("Ratis", "Ratis", "Liquiditat", "1,38")>
-    Sub EachViewPrintsCompanyTitleAndContent(ByVal Vista As String, ByVal Titol As String, ByVal Contingut As String, ByVal Import As String)
+    <InlineData("Inversions", "Previsió 1 any", "Inversions", "Quota amort.:", "100,00 100,00 100,00 100,00 100,00 100,00 100,00 100,00 100,00 100,00 100,00 100,00")>
+    <InlineData("Inversions", "Previsió 6 anys", "Inversions", "Quota amort.:", "1.200,00 1.200,00 1.200,00 1.200,00 1.200,00 1.200,00")>
+    <InlineData("RecursosFinancers", "Previsió 1 any", "Recursos financers", "Pagaments:", "250,00 250,00 250,00 250,00 250,00 250,00 250,00 250,00 250,00 250,00 250,00 250,00")>
+    <InlineData("RecursosFinancers", "Previsió 6 anys", "Recursos financers", "Pagaments:", "3.000,00 3.000,00 3.000,00 3.000,00 0,00 0,00")>
+    <InlineData("Compres", "Previsió 1 any", "Compres", "Valor compres:", "0,00 0,00 1.000,00 0,00 0,00 0,00 0,00 0,00 0,00 0,00 0,00 0,00")>
+    <InlineData("Compres", "Previsió 6 anys", "Compres", "Valor compres:", "1.000,00 0,00 1.000,00 0,00 0,00 0,00")>
+    <InlineData("Vendes", "Previsió 1 any", "Vendes", "Cobraments:", "0,00 0,00 0,00 23.600,00 0,00 0,00 0,00 0,00 0,00 0,00 0,00 0,00")>
+    <InlineData("Vendes", "Previsió 6 anys", "Vendes", "Valor vendes:", "20.000,00 0,00 30.000,00 0,00 0,00 0,00")>
+    <InlineData("AltresDespeses", "Previsió 1 any", "Altres despeses", "Valor total:", "0,00 0,00 590,00 0,00 0,00 0,00 0,00 0,00 0,00 0,00 0,00 0,00")>
+    <InlineData("AltresDespeses", "Previsió 6 anys", "Altres despeses", "Valor despeses:", "500,00 0,00 0,00 0,00 0,00 0,00")>
+    <InlineData("RecursosHumans", "Previsió 1 any", "Recursos humans", "Creditors S.S.:", "0,00 0,00 0,00 0,00 0,00 0,00 0,00 0,00 0,00 0,00 0,00 300,00")>
+    <InlineData("RecursosHumans", "Previsió 6 anys", "Recursos humans", "Sou Brut:", "12.000,00 12.000,00 12.000,00 12.000,00 12.000,00 12.000,00")>
+    <InlineData("PlaTresoreria", "Previsió 1 any", "Pla de Tresoreria", "SALDO DE TRESORERIA", "20.750,00 7.400,00 4.080,00 24.600,00 23.050,00 21.500,00 19.950,00 18.400,00 16.850,00 15.300,00 13.750,00 12.200,00")>
+    <InlineData("PlaTresoreria", "Previsió 6 anys", "Pla de Tresoreria", "SALDO DE TRESORERIA (acumulat)", "12.200,00 -6.675,00 -26.455,00 -17.775,00 -33.375,00 -48.975,00")>
+    <InlineData("PiG", "Previsió 1 any", "Pèrdues i Guanys", "D) RESULTAT DE L'EXERCICI", "-1.450,00 -1.450,00 17.050,00 -1.450,00 -1.450,00 -1.450,00 -1.450,00 -1.450,00 -1.450,00 -1.450,00 -1.450,00 -1.450,00")>
+    <InlineData("PiG", "Previsió 6 anys", "Pèrdues i Guanys", "D) RESULTAT DE L'EXERCICI", "825,00 -17.400,00 8.700,00 -17.400,00 -16.800,00 -16.800,00")>
+    <InlineData("Balanc", "Previsió 1 any", "Balanç de situació", "TOTAL PATRIMONI NET I PASSIU", "21.000,00")>
+    <InlineData("Balanc", "Previsió 6 anys", "Balanç de situació", "TOTAL PATRIMONI NET I PASSIU", "21.000,00 925,00 15.345,00 -12.575,00 -29.375,00 -46.175,00")>
+    <InlineData("Ratis", "Previsió 1 any", "Ratis", "Liquiditat", "4,10")>
+    <InlineData("Ratis", "Previsió 6 anys", "Ratis", "Liquiditat", "4,10 -2,47 0,83 -59,25 -111,25 -163,25")>
+    Sub EachViewPrintsWholeLandscapePages(ByVal Vista As String, ByVal Mode As String, ByVal Titol As String, ByVal Fila As String, ByVal Valors As String)
         EmpresaCompleta()
-        Dim Text As String = Imprimeix(Vista)
-        Assert.Contains("Prova", Text)
-        Assert.Contains(Titol & " - Previsió 6 anys", Text)
-        Assert.Contains(Contingut, Text)
-        Assert.Contains(Import, Text)
+        If Mode = "Previsió 1 any" Then MDI.mnuBasic.PerformClick()
+        Dim Text As String = Imprimeix(Vista, Alternatiu:=Fila.EndsWith("(acumulat)"))
+        Assert.Matches("Prova +\d\d/\d\d/\d{4} - Pàgina 1", Text)
+        Assert.Contains(Titol & " - " & Mode, Text)
+        Assert.Matches("(?m)^ *" & Regex.Escape(Fila) & " +" & String.Join(" +", Valors.Split(" "c).Select(AddressOf Regex.Escape)) & " *$", Text)
     End Sub
 
     <Fact>
