@@ -200,8 +200,10 @@ Public Class clsPrint
         mintPage += 1
         g = e.Graphics
         ' Every page passes here first. Mono draws text in points but shapes in hundredths of an
-        ' inch; a unit of 0.72 points is a hundredth of an inch for both.
+        ' inch; a unit of 0.72 points is a hundredth of an inch for both. The next page may reuse
+        ' this Graphics, so the scale is set afresh.
         g.PageUnit = GraphicsUnit.Point
+        g.ResetTransform()
         g.ScaleTransform(0.72, 0.72)
         'Impressió del títol
         g.SmoothingMode = SmoothingMode.HighQuality

@@ -9,8 +9,8 @@ Public Class ImpressioTests
 
     ''' <summary>
     ''' Opens the view, with its alternative labels when Alternatiu is set, prints it from the main
-    ''' window answering the print dialog with Boto, and
-    ''' returns the text of the PDF that CUPS-PDF writes, or "" when none comes.
+    ''' window answering the print dialog with Boto, and returns the text of the PDF that CUPS-PDF
+    ''' writes, laid out and then word by word with its place, or "" when none comes.
     ''' </summary>
     Private Function Imprimeix(ByVal Vista As String, Optional ByVal Boto As String = "OK", Optional ByVal Alternatiu As Boolean = False) As String
         Dim Abans As String() = Pdfs()
@@ -21,9 +21,12 @@ Public Class ImpressioTests
             Dim Nous As String() = Pdfs().Except(Abans).ToArray()
             If Nous.Length > 0 Then
                 Threading.Thread.Sleep(1000)
-                Dim Proces As Process = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & Nous(0) & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = System.Text.Encoding.UTF8})
-                Dim Sortida As String = Proces.StandardOutput.ReadToEnd()
-                Proces.WaitForExit()
+                Dim Sortida As String = ""
+                For Each Opcio As String In {"-layout", "-bbox"}
+                    Dim Proces As Process = Process.Start(New ProcessStartInfo("pdftotext", Opcio & " """ & Nous(0) & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = System.Text.Encoding.UTF8})
+                    Sortida &= Proces.StandardOutput.ReadToEnd()
+                    Proces.WaitForExit()
+                Next
                 Return Sortida
             End If
             Threading.Thread.Sleep(200)
@@ -63,6 +66,8 @@ Public Class ImpressioTests
         If Mode = "Previsió 1 any" Then MDI.mnuBasic.PerformClick()
         Dim Text As String = Imprimeix(Vista, Alternatiu:=Fila.EndsWith("(acumulat)"))
         Assert.Matches("Prova +\d\d/\d\d/\d{4} - Pàgina 1", Text)
+        ' Every page's header is drawn at the same scale, so its page number stands at one place.
+        Assert.Single(Regex.Matches(Text, "xMin=""([\d.]+)""[^>]*>Pàgina<").Cast(Of Match).Select(Function(m) m.Groups(1).Value).Distinct())
         Assert.Contains(Titol & " - " & Mode, Text)
         Assert.Matches("(?m)^ *" & Regex.Escape(Fila) & " +" & String.Join(" +", Valors.Split(" "c).Select(AddressOf Regex.Escape)) & " *$", Text)
     End Sub
