@@ -71,7 +71,7 @@ Public Class frmDadesGenerals
     ''' e.Cancel keeps focus in the box until the text is numeric. For example, "7.5" becomes "7,5"
     ''' and is shown as 7,50.
     ''' </summary>
-    Private Sub Text_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtImpost.Validating, txtIVA1.Validating, txtIVA2.Validating, txtIPC.Validating
+    Private Sub Text_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtImpost.Validating, txtIVA1.Validating, txtIVA2.Validating, txtIVA3.Validating, txtRE1.Validating, txtRE2.Validating, txtRE3.Validating, txtIPC.Validating
         sender.text = Replace(sender.text, ".", ",")
         If Not IsNumeric(sender.text) Then
             MsgBox("Dades incorrectes.", MsgBoxStyle.Exclamation)

@@ -19,6 +19,19 @@ Public Class EmpresaTests
     End Sub
 
     <Fact>
+    Sub GeneralDataTakesEveryRateWithADecimalPoint()
+        NovaEmpresa()
+        AmbDialeg(Of frmDadesGenerals)(
+            Sub(f)
+                f.txtIVA3.Text = "4.5" : f.txtRE1.Text = "1.5" : f.txtRE2.Text = "1.4" : f.txtRE3.Text = "0.5"
+                f.ValidateChildren()
+                f.btnNew.PerformClick()
+            End Sub,
+            Sub() MDI.mnuDadesGenerals.PerformClick())
+        Assert.Equal({4.5D, 1.5D, 1.4D, 0.5D}, {gEmpresa.IVA3, gEmpresa.RE1, gEmpresa.RE2, gEmpresa.RE3})
+    End Sub
+
+    <Fact>
     Sub WrongParaulaClauLeavesNoCompanyLoaded()
         NovaEmpresa("Tancada").ParaulaClau = "secret"
         gEmpresa.Save("")
