@@ -319,7 +319,7 @@ Public Class frmRecFin3
         Dim dec1 As Decimal
         Dim decCapital As Decimal
         Dim decRestant As Decimal
-        Dim i, imes, mes, imesCar, mesCar, num1 As Integer
+        Dim i, imes, mes, imesCar, mesCar, num1, iParcial, mesParcial As Integer
         Dim NumQuotes, Interval As Integer
 
         Try
@@ -330,6 +330,8 @@ Public Class frmRecFin3
             ' The output arrays stay all zero when there is no amount or no term.
             If Import = 0 Or Anys = 0 Then Exit Sub
             decRestant = Import
+            ' No partial repayment yet: slot -1 is no slot.
+            mesParcial = -1
             ' cboQuotes only offers divisors of 12, so Interval is a whole number of months: 12
             ' gives 1, 4 gives 3.
             Interval = 12 / QuotesAny
@@ -426,7 +428,9 @@ Public Class frmRecFin3
                 'calcul fi anys limit
                 If imes > 6 Then Exit Sub
 
-                dec1 = IPmt(Interes / 100 / QuotesAny, i + 1, NumQuotes, decCapital) * -1
+                ' After a partial repayment, decCapital is a new loan over the instalments left
+                ' from iParcial on.
+                dec1 = IPmt(Interes / 100 / QuotesAny, i + 1 - iParcial, NumQuotes - iParcial, decCapital) * -1
                 dec1 = Math.Round(dec1, 2)
 
                 'ajust quota final
@@ -462,19 +466,22 @@ Public Class frmRecFin3
 
                 'comissio parcial
                 dec2 = mRecursFinancer.CancelacioParcial.Saldos(mes)
-                ' A partial repayment replaces the slot's payment and adds its fee to interest. It
-                ' then swaps this instalment's capital for the repaid amount net of the slot's
-                ' interest. The instalment is recomputed over the instalments still due.
-                If dec2 <> 0 Then
-                    decQuotes(mes) = dec2
+                ' A partial repayment replaces the first instalment of its slot (a yearly slot
+                ' holds several) and adds its fee to interest. It then swaps this instalment's
+                ' capital for the repaid amount net of this instalment's interest and the fee. The
+                ' instalment is recomputed over the instalments still due.
+                If dec2 <> 0 And mes <> mesParcial Then
+                    mesParcial = mes
+                    decQuotes(mes) = decQuotes(mes) - decQuotaScen + dec2
                     decInteressos(mes) = decInteressos(mes) + Math.Round((dec2 * ComCancelacioParcial) / 100, 2)
 
                     decImportRestant = decImportRestant - (decQuotaScen - dec1)
-                    decImportRestant = decImportRestant + Math.Round(dec2 - decInteressos(mes), 2)
+                    decImportRestant = decImportRestant + Math.Round(dec2 - dec1 - Math.Round((dec2 * ComCancelacioParcial) / 100, 2), 2)
 
                     ' From here on decCapital and decQuota describe the balance still owed, so
                     ' later interest and instalments follow the reduced debt.
                     decCapital = Import - decImportRestant
+                    iParcial = i + 1
 
                     decQuota = PMT(Interes / 100 / QuotesAny, NumQuotes - (i + 1), decCapital, 0) * -1
                     decQuota = Math.Round(decQuota, 2)

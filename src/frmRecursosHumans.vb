@@ -392,10 +392,9 @@ Public Class frmRecursosHumans
                 If intAny = 0 Then intAny = 12
 
                 ' The increment compounds because the running pay is carried from month to month:
-                ' 1000 with 3% then 2% becomes 1030 in year 2 and 1050.60 in year 3. Round on
-                ' Decimal keeps two decimals of the fraction with ties to even, so 2.4 and 2.5 are
-                ' both applied as 0.02.
-                sngIncrement = 1 + Round((Me.GetIncrement(i) / 100), 2)
+                ' 1000 with 3% then 2% becomes 1030 in year 2 and 1050.60 in year 3. The percent
+                ' keeps its two decimals, so 2.5 is applied as 0.025.
+                sngIncrement = 1 + Round((Me.GetIncrement(i) / 100), 4)
                 sngDespesaGlobal = sngDespesaGlobal * sngIncrement
                 ' The social security value rises by the same factor as pay. Unchecked months
                 ' still compound, so an increment lands even in a month that pays nothing.
@@ -520,7 +519,7 @@ Public Class frmRecursosHumans
                 ' period accrued.
                 tblMes(intPeriode).PagSS = sngCreditor
 
-                sngIncrement = 1 + Round((Me.GetIncrement(intPeriode) / 100), 2)
+                sngIncrement = 1 + Round((Me.GetIncrement(intPeriode) / 100), 4)
                 sngDespesaGlobal = sngDespesaGlobal * sngIncrement
                 sngSSGlobal = sngSSGlobal * sngIncrement
 
