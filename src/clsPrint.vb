@@ -62,6 +62,8 @@ Public Class clsPrint
     Public Function Config() As Boolean
         Printer = New PrintDocument
         Dialog = New PrintDialog
+        ' Each print job counts its pages from 1.
+        mintPage = 0
         Dim Resposta As DialogResult
         With Dialog
             .AllowCurrentPage = False
@@ -390,7 +392,8 @@ Public Class clsPrint
             g = Nothing
         Catch ex As Exception
             ' Any error while drawing, such as a missing or non-numeric attribute, ends the
-            ' document on this page with no message.
+            ' document on this page and is shown.
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
             e.HasMorePages = False
         Finally
             Element = Nothing
@@ -502,7 +505,7 @@ Public Class clsPrint
                         If RecursFinancer.PeriodeCancelacioTotal = 0 Then
                             g.DrawString("N/A", NormalFont, Brushes.Black, 395, m + 70)
                         Else
-                            g.DrawString(gPeriodes(CInt(RecursFinancer.PeriodeCancelacioTotal + 1)) & "%", NormalFont, Brushes.Black, 395, m + 70)
+                            g.DrawString(gPeriodesTextes(CInt(RecursFinancer.PeriodeCancelacioTotal) - 1), NormalFont, Brushes.Black, 395, m + 70)
                         End If
                         If (m + 42) > j Then j = (m + 70)
 
@@ -603,6 +606,7 @@ Public Class clsPrint
 
             g = Nothing
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
             e.HasMorePages = False
         Finally
             Element = Nothing
@@ -736,6 +740,7 @@ Public Class clsPrint
 
             g = Nothing
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
             e.HasMorePages = False
         Finally
             Element = Nothing
@@ -857,6 +862,7 @@ Public Class clsPrint
 
             g = Nothing
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
             e.HasMorePages = False
         Finally
             Element = Nothing
@@ -965,6 +971,7 @@ Public Class clsPrint
 
             g = Nothing
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
             e.HasMorePages = False
         Finally
             Element = Nothing
@@ -1052,7 +1059,9 @@ Public Class clsPrint
 
                 If k = 0 Then k = Interline
                 m = (k + 28)
-                If (e.PageBounds.Height - 50 - m) < 168 Then
+                ' The next record's rows reach m + 280 (period 17), so it starts here only with
+                ' that room left.
+                If (e.PageBounds.Height - 50 - m) < 280 Then
                     mintCurrentRecord = i + 1
                     e.HasMorePages = True
                     Exit Sub
@@ -1134,6 +1143,7 @@ Public Class clsPrint
 
             g = Nothing
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
             e.HasMorePages = False
         Finally
             Element = Nothing
@@ -1210,7 +1220,7 @@ Public Class clsPrint
                     End Select
 
                     ' The 16-high band starts 2 above the row so the 14-unit text sits inside it.
-                    If Color IsNot Nothing Then .FillRectangle(Color, 20, m - 2, e.PageBounds.Width - 60, 16)
+                    If Color IsNot Nothing Then .FillRectangle(Color, 20, m - 2, e.PageBounds.Width - 60, 16) : Color.Dispose()
 
                     If AlternativeText Then
                         e.Graphics.DrawString(Linia.Text2, Font, Brushes.Black, 25, m)
@@ -1238,6 +1248,7 @@ Public Class clsPrint
                 Next
             End With
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
             Linia = Nothing
         End Try
     End Sub
@@ -1246,6 +1257,7 @@ Public Class clsPrint
         LiniesInforme = Linies
         AlternativeText = AltText
         mintCurrentRecord = 1
+        mintCurrentPeriod = 0
         mTitle = "Pèrdues i Guanys"
         Printer.DocumentName = "EINA - " & gEmpresa.Nom & " - " & mTitle
         AddHandler Printer.PrintPage, AddressOf PrintPagePiG
@@ -1309,7 +1321,7 @@ Public Class clsPrint
                     End Select
                     ' PiG, Pla and Ratis draw each row one Interline below m because their period
                     ' labels take two lines above.
-                    If Color IsNot Nothing Then .FillRectangle(Color, 20, m + Interline - 2, e.PageBounds.Width - 60, 16)
+                    If Color IsNot Nothing Then .FillRectangle(Color, 20, m + Interline - 2, e.PageBounds.Width - 60, 16) : Color.Dispose()
 
                     If AlternativeText Then
                         e.Graphics.DrawString(Linia.Text2, Font, Brushes.Black, 25, m + Interline)
@@ -1318,10 +1330,10 @@ Public Class clsPrint
                     End If
                     For i = PrimerPeriode To UltimPeriode
                         ' When the range goes past period 11 (Basic and Avançat), each line stops
-                        ' at column 11 and asks for another page with mintCurrentPeriod = 12. If
-                        ' all lines fit on one page, mintCurrentRecord is still 1, so that page
-                        ' repeats every line with the remaining periods. Consolidat ranges end at
-                        ' 11 or earlier and need only one pass.
+                        ' at column 11 and asks for another page with mintCurrentPeriod = 12. A
+                        ' page break keeps the pass's periods, and after the last line the next
+                        ' page repeats every line from the first with the remaining periods.
+                        ' Consolidat ranges end at 11 or earlier and need only one pass.
                         If (PrimerPeriode = 0) And (i > 11) Then
                             mintCurrentPeriod = 12
                             e.HasMorePages = True
@@ -1335,12 +1347,15 @@ Public Class clsPrint
                     m = m + Interline
                     If ((e.PageBounds.Height - 50 - m) < 42) AndAlso (k < LiniesInforme.Count) Then
                         mintCurrentRecord = k + 1
+                        mintCurrentPeriod = PrimerPeriode
                         e.HasMorePages = True
                         Exit Sub
                     End If
                 Next
+                mintCurrentRecord = 1
             End With
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
             Linia = Nothing
         End Try
     End Sub
@@ -1349,6 +1364,7 @@ Public Class clsPrint
         LiniesInforme = Linies
         AlternativeText = AltText
         mintCurrentRecord = 1
+        mintCurrentPeriod = 0
         mTitle = "Pla de Tresoreria"
         Printer.DocumentName = "EINA - " & gEmpresa.Nom & " - " & mTitle
         AddHandler Printer.PrintPage, AddressOf PrintPagePla
@@ -1396,7 +1412,7 @@ Public Class clsPrint
                             Font = SmallFont : Color = Nothing
                     End Select
 
-                    If Color IsNot Nothing Then .FillRectangle(Color, 20, m + Interline - 2, e.PageBounds.Width - 60, 16)
+                    If Color IsNot Nothing Then .FillRectangle(Color, 20, m + Interline - 2, e.PageBounds.Width - 60, 16) : Color.Dispose()
                     If AlternativeText Then
                         e.Graphics.DrawString(Linia.Text2, Font, Brushes.Black, 25, m + Interline)
                     Else
@@ -1416,12 +1432,15 @@ Public Class clsPrint
                     m = m + Interline
                     If ((e.PageBounds.Height - 50 - m) < 42) AndAlso (k < LiniesInforme.Count) Then
                         mintCurrentRecord = k + 1
+                        mintCurrentPeriod = PrimerPeriode
                         e.HasMorePages = True
                         Exit Sub
                     End If
                 Next
+                mintCurrentRecord = 1
             End With
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
             Linia = Nothing
         End Try
     End Sub
@@ -1486,7 +1505,7 @@ Public Class clsPrint
                         Case Else
                             Font = SmallFont : Color = Nothing
                     End Select
-                    If Color IsNot Nothing Then .FillRectangle(Color, 20, m + Interline - 2, e.PageBounds.Width - 60, 16)
+                    If Color IsNot Nothing Then .FillRectangle(Color, 20, m + Interline - 2, e.PageBounds.Width - 60, 16) : Color.Dispose()
                     ' cells holds the wrapped lines of this row's label and is reset for every
                     ' row.
                     ReDim cells(0)
@@ -1525,6 +1544,7 @@ Public Class clsPrint
                 Next
             End With
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
             Linia = Nothing
         End Try
     End Sub

@@ -8,15 +8,22 @@ Public Class ImpressioTests
     End Function
 
     ''' <summary>
-    ''' Opens the view, with its alternative labels when Alternatiu is set, prints it from the main
-    ''' window answering the print dialog with Boto, and returns the text of the PDF that CUPS-PDF
-    ''' writes, laid out and then word by word with its place, or "" when none comes.
+    ''' Opens the view, with its alternative labels when Alternatiu is set, and prints it from the
+    ''' main window.
     ''' </summary>
     Private Function Imprimeix(ByVal Vista As String, Optional ByVal Boto As String = "OK", Optional ByVal Alternatiu As Boolean = False) As String
-        Dim Abans As String() = Pdfs()
         MDI.OpenItem(Vista)
         If Alternatiu Then CType(MDI.pnlLlista.Controls(0), ctlInforme).btnTextAlternatiu.PerformClick()
-        AmbDialeg(Of Form)(Sub(f) Prem(f, Boto), Sub() MDI.mnuPrint.PerformClick())
+        Return Pdf(Sub() MDI.mnuPrint.PerformClick(), Boto)
+    End Function
+
+    ''' <summary>
+    ''' Runs Accio answering the print dialog with Boto, and returns the text of the PDF that
+    ''' CUPS-PDF writes, laid out and then word by word with its place, or "" when none comes.
+    ''' </summary>
+    Private Function Pdf(ByVal Accio As Action, Optional ByVal Boto As String = "OK") As String
+        Dim Abans As String() = Pdfs()
+        AmbDialeg(Of Form)(Sub(f) Prem(f, Boto), Accio)
         For Intent As Integer = 1 To 300
             Dim Nous As String() = Pdfs().Except(Abans).ToArray()
             If Nous.Length > 0 Then
@@ -70,6 +77,50 @@ Public Class ImpressioTests
         Assert.Single(Regex.Matches(Text, "xMin=""([\d.]+)""[^>]*>Pàgina<").Cast(Of Match).Select(Function(m) m.Groups(1).Value).Distinct())
         Assert.Contains(Titol & " - " & Mode, Text)
         Assert.Matches("(?m)^ *" & Regex.Escape(Fila) & " +" & String.Join(" +", Valors.Split(" "c).Select(AddressOf Regex.Escape)) & " *$", Text)
+    End Sub
+
+    ''' <summary>
+    ''' A PiG or Pla longer than a page prints every line with the first twelve periods and then
+    ''' every line with the years, also when one clsPrint prints the two one after the other.
+    ''' </summary>
+    <Fact>
+    Sub LongReportPrintsEveryLineWithEveryPeriod()
+        NovaEmpresa()
+        MDI.mnuAvancat.PerformClick()
+        Dim Linies As New Collection
+        For l As Integer = 1 To 60
+            Dim Linia As New clsInformeLinia("PiG", "L" & l, "Línia " & l, "", 0, "", 0)
+            For p As Integer = 0 To 17
+                Linia.Valors.Saldos(p) = p + 1
+            Next
+            Linies.Add(Linia)
+        Next
+        Dim Fila = Function(l As Integer, Primer As Integer, Ultim As Integer) "(?m)^ *Línia " & l & " +" & String.Join(" +", Enumerable.Range(Primer, Ultim - Primer + 1).Select(Function(v) v & ",00")) & " *$"
+        Dim Impressio As New clsPrint
+        For Each Imprimir As Action In {Sub() Impressio.PrintPiG(Linies, False), Sub() Impressio.PrintPla(Linies, False)}
+            Dim Text As String = Pdf(Sub() If Impressio.Config() Then Imprimir())
+            For Each l As Integer In {1, 60}
+                Assert.Matches(Fila(l, 1, 12), Text)
+                Assert.Matches(Fila(l, 13, 18), Text)
+            Next
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' A staff member whose pay reaches the last year starts on a new page when its rows would pass
+    ''' the page's foot.
+    ''' </summary>
+    <Fact>
+    Sub StaffRecordThatWouldPassThePageFootStartsANewPage()
+        NovaEmpresa()
+        MDI.mnuAvancat.PerformClick()
+        For r As Integer = 1 To 3
+            Dim Persona As New clsRecursHuma(Guid.NewGuid.ToString)
+            Persona.Descripcio = "Persona " & r
+            If r < 3 Then Persona.SouBrut.Saldos(13) = 1000 Else Persona.SouBrut.Saldos(17) = 7777
+            Persona.Save()
+        Next
+        Assert.Matches("(?m)^ *2031 +7\.777,00", Imprimeix("RecursosHumans"))
     End Sub
 
     <Fact>
