@@ -313,7 +313,7 @@ Public Class frmRecFin3
                                         ByVal PeriodeCancelacioTotal As Integer, _
                                         ByVal ComCancelacioParcial As Decimal)
 
-        Dim dec, decImportRestant As Decimal
+        Dim dec, decImportRestant, decComissio As Decimal
         Dim decQuota, decQuotaScen As Decimal
         Dim dec2 As Decimal
         Dim dec1 As Decimal
@@ -473,10 +473,11 @@ Public Class frmRecFin3
                 If dec2 <> 0 And mes <> mesParcial Then
                     mesParcial = mes
                     decQuotes(mes) = decQuotes(mes) - decQuotaScen + dec2
-                    decInteressos(mes) = decInteressos(mes) + Math.Round((dec2 * ComCancelacioParcial) / 100, 2)
+                    decComissio = Math.Round((dec2 * ComCancelacioParcial) / 100, 2)
+                    decInteressos(mes) = decInteressos(mes) + decComissio
 
                     decImportRestant = decImportRestant - (decQuotaScen - dec1)
-                    decImportRestant = decImportRestant + Math.Round(dec2 - dec1 - Math.Round((dec2 * ComCancelacioParcial) / 100, 2), 2)
+                    decImportRestant = decImportRestant + Math.Round(dec2 - dec1 - decComissio, 2)
 
                     ' From here on decCapital and decQuota describe the balance still owed, so
                     ' later interest and instalments follow the reduced debt.

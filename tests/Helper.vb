@@ -84,6 +84,18 @@ Module Helper
     End Sub
 
     ''' <summary>
+    ''' A loan with interest, monthly, entered and saved in its form.
+    ''' </summary>
+    Sub NouPrestec(ByVal Valor As String, ByVal Interes As String, ByVal Anys As String)
+        AmbDialeg(Of frmRecFin3)(
+            Sub(f)
+                f.txtDescripcio.Text = "Préstec" : f.txtValor.Text = Valor : f.txtInteres.Text = Interes : f.txtAnys.Text = Anys
+                f.btnSave.PerformClick()
+            End Sub,
+            Sub() Call New frmRecFin3().ShowDialog())
+    End Sub
+
+    ''' <summary>
     ''' The main window as the program reaches it: the default instance of frmMDI.
     ''' </summary>
     ReadOnly Property MDI As frmMDI

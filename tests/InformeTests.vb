@@ -147,12 +147,7 @@ Public Class InformeTests
         Dim Capital As New clsRecursFinancer(Guid.NewGuid.ToString, 0)
         Capital.Descripcio = "Capital" : Capital.Cobrament.Saldos(0) = 25000 : Capital.ValorEntrada.Saldos(0) = 25000
         Capital.Save()
-        AmbDialeg(Of frmRecFin3)(
-            Sub(f)
-                f.txtDescripcio.Text = "Préstec" : f.txtValor.Text = "12000" : f.txtInteres.Text = "12" : f.txtAnys.Text = "2"
-                f.btnSave.PerformClick()
-            End Sub,
-            Sub() Call New frmRecFin3().ShowDialog())
+        NouPrestec("12000", "12", "2")
         Venda(1, 10000, 2)
         Venda(10, 20000, 13)
         Compra(1, 6000, 3)

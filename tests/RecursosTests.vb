@@ -9,12 +9,7 @@ Public Class RecursosTests
     Sub PartialRepaymentInAYearIsPaidOnceAndLaterInterestFollowsTheBalance()
         NovaEmpresa()
         MDI.mnuAvancat.PerformClick()
-        AmbDialeg(Of frmRecFin3)(
-            Sub(f)
-                f.txtDescripcio.Text = "Préstec" : f.txtValor.Text = "12000" : f.txtInteres.Text = "6" : f.txtAnys.Text = "3"
-                f.btnSave.PerformClick()
-            End Sub,
-            Sub() Call New frmRecFin3().ShowDialog())
+        NouPrestec("12000", "6", "3")
         Dim Prestec As New clsRecursFinancer(CType(gEmpresa.RecursosFinancers.FirstChild, XmlElement))
         Prestec.CancelacioParcial.Saldos(13) = 3000
         Prestec.Save()
