@@ -55,11 +55,11 @@ Public Class clsAltraDespesa
             ' The element is created detached. Save appends it to AltresDespeses the first time.
             mNode = gEmpresa.Data.CreateElement("AltraDespesa")
 
-            Valor = New clsSaldo(TipusElement.Altra, NewCodi, 29)
-            ValorIVA = New clsSaldo(TipusElement.Altra, NewCodi, 30)
-            Pagament = New clsSaldo(TipusElement.Altra, NewCodi, 31)
-            IVA = New clsSaldo(TipusElement.Altra, NewCodi, 32)
-            Proveidor = New clsSaldo(TipusElement.Altra, NewCodi, 35)
+            Valor = New clsSaldo(TipusElement.Altra, NewCodi, TipusValor.AltraValor)
+            ValorIVA = New clsSaldo(TipusElement.Altra, NewCodi, TipusValor.AltraValorIVA)
+            Pagament = New clsSaldo(TipusElement.Altra, NewCodi, TipusValor.AltraPagament)
+            IVA = New clsSaldo(TipusElement.Altra, NewCodi, TipusValor.AltraIVA)
+            Proveidor = New clsSaldo(TipusElement.Altra, NewCodi, TipusValor.AltraProveidor)
 
         Catch ex As Exception
 

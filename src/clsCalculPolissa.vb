@@ -112,7 +112,7 @@ Public Class clsCalculPolissa
                     mTmpImport = mTmpApuntCompte.ChildNodes(Periode).InnerText
                     ' Signe 0 adds the period value; any other sign subtracts it. With no entries
                     ' the result is 0.
-                    If CDbl(mTmpApuntCompte.Attributes("Signe").Value) = 0 Then mTmpDH = mTmpImport Else mTmpDH = mTmpImport * (-1)
+                    If CDbl(mTmpApuntCompte.Attributes("Signe").Value) = Signe.Deure Then mTmpDH = mTmpImport Else mTmpDH = mTmpImport * (-1)
                     'Efecte suma, agregue un nou moviment al saldos del Periode
                     SaldoCompte += mTmpDH
                 Next

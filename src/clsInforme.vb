@@ -145,7 +145,7 @@ Public Class clsInforme
 
                                     ' Signe 0 keeps the stored sign, and any other value negates
                                     ' it.
-                                    If ele.Attributes!Signe.Value = 0 Then
+                                    If ele.Attributes!Signe.Value = Signe.Deure Then
                                         export = valor
                                     Else
                                         export = -valor
@@ -318,7 +318,7 @@ Public Class clsInforme
                         Next
                     End If
 
-                    If ele.Attributes!Signe.Value = 0 Then
+                    If ele.Attributes!Signe.Value = Signe.Deure Then
                         export = saldo
                     Else
                         export = -saldo
@@ -499,7 +499,7 @@ Public Class clsInformeLinia
             ele = DirectCast(gEmpresa.Saldos.SelectSingleNode("Saldo[@TipusElement='" & TipusElement.Linia & "'][@Element='" & Informe & "-" & cCodi & "'][@TipusValor='" & TipusValor.Dolar & "']"), XmlElement)
 
             If ele Is Nothing Then
-                Me.Consolidat = New clsSaldo(TipusElement.Consolidat, Informe & "-" & cCodi, 0, 0)
+                Me.Consolidat = New clsSaldo(TipusElement.Consolidat, Informe & "-" & cCodi, TipusValor.Dolar, 0)
             Else
                 Me.Consolidat = New clsSaldo(ele, 0)
             End If

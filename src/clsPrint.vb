@@ -246,21 +246,21 @@ Public Class clsPrint
                 ' Descripcio, Tipus, Codi, PorcIVA and AnysAmortitzacio must be present. The
                 ' attribute indexer returns Nothing for a missing name, so .Value throws and the
                 ' catch ends the document.
-                g.DrawString(Element.Attributes("Descripcio").Value & " (" & gActiusTipus(CInt(Element.Attributes("Tipus").Value)) & ")", NormalFontBold, Brushes.Black, 25, m)
+                g.DrawString(Element.Attributes("Descripcio").Value & " (" & gActiusTipus(CInt(Element.Attributes("Tipus").Value)) & ")", NormalFontBold, Brushes.Black, LeftMargin, m)
                 g.DrawLine(Pens.Black, LeftMargin, m + 13, e.PageBounds.Width - 22, m + 13)
 
                 g.DrawString("Valor:", NormalFontBold, Brushes.Black, 40, m + Interline)
                 ' '#,##0.#0' always shows two decimals with group separators: 1234.5 prints as
                 ' 1,234.50, with separators following the current culture.
-                g.DrawString(Format(gEmpresa.GetSingleSaldo(TipusElement.Inversio, Element.Attributes("Codi").Value, 0), "#,##0.#0"), NormalFont, Brushes.Black, 145, m + Interline)
+                g.DrawString(Format(gEmpresa.GetSingleSaldo(TipusElement.Inversio, Element.Attributes("Codi").Value, TipusValor.InvValor), "#,##0.#0"), NormalFont, Brushes.Black, 145, m + Interline)
                 g.DrawString("% IVA:", NormalFontBold, Brushes.Black, 40, m + 28)
                 g.DrawString(Format(gEmpresa.GetIVA(CInt(Element.Attributes("PorcIVA").Value)), "#,##0.#0"), NormalFont, Brushes.Black, 145, m + 28)
                 g.DrawString("Quota IVA:", NormalFontBold, Brushes.Black, 40, m + 42)
-                g.DrawString(Format(gEmpresa.GetSingleSaldo(TipusElement.Inversio, Element.Attributes("Codi").Value, 7), "#,##0.#0"), NormalFont, Brushes.Black, 145, m + 42)
+                g.DrawString(Format(gEmpresa.GetSingleSaldo(TipusElement.Inversio, Element.Attributes("Codi").Value, TipusValor.InvIVA), "#,##0.#0"), NormalFont, Brushes.Black, 145, m + 42)
                 g.DrawString("Valor total:", NormalFontBold, Brushes.Black, 40, m + 56)
-                g.DrawString(Format(gEmpresa.GetSingleSaldo(TipusElement.Inversio, Element.Attributes("Codi").Value, 1), "#,##0.#0"), NormalFont, Brushes.Black, 145, m + 56)
+                g.DrawString(Format(gEmpresa.GetSingleSaldo(TipusElement.Inversio, Element.Attributes("Codi").Value, TipusValor.InvValorIVA), "#,##0.#0"), NormalFont, Brushes.Black, 145, m + 56)
                 g.DrawString("Per. adquisició:", NormalFontBold, Brushes.Black, 40, m + 70)
-                g.DrawString(gEmpresa.GetSinglePeriode(TipusElement.Inversio, Element.Attributes("Codi").Value, 0), NormalFont, Brushes.Black, 145, m + 70)
+                g.DrawString(gEmpresa.GetSinglePeriode(TipusElement.Inversio, Element.Attributes("Codi").Value, TipusValor.InvValor), NormalFont, Brushes.Black, 145, m + 70)
                 g.DrawString("Anys amort.:", NormalFontBold, Brushes.Black, 40, m + 84)
                 g.DrawString(Element.Attributes("AnysAmortitzacio").Value, NormalFont, Brushes.Black, 145, m + 84)
                 If (m + 84) > j Then j = (m + 84)
@@ -331,7 +331,7 @@ Public Class clsPrint
                 Exit Sub
             End If
 
-            g.DrawString("Resum Inversions", NormalFontBold, Brushes.Black, 25, m)
+            g.DrawString("Resum Inversions", NormalFontBold, Brushes.Black, LeftMargin, m)
             g.DrawLine(Pens.Black, LeftMargin, m + 13, e.PageBounds.Width - 22, m + 13)
             g.DrawString("Valor inversions:", NormalFontBold, Brushes.Black, 40, m + 42)
             g.DrawString("IVA inversions:", NormalFontBold, Brushes.Black, 40, m + 56)
@@ -417,7 +417,7 @@ Public Class clsPrint
                 j = 0
                 Element = CType(gEmpresa.RecursosFinancers.ChildNodes.Item(h), XmlElement)
                 RecursFinancer = New clsRecursFinancer(Element)
-                g.DrawString(Element.Attributes("Descripcio").Value & " (" & gRecursosFinancersTipus(CInt(Element.Attributes("Tipus").Value)) & ")", NormalFontBold, Brushes.Black, 25, m)
+                g.DrawString(Element.Attributes("Descripcio").Value & " (" & gRecursosFinancersTipus(CInt(Element.Attributes("Tipus").Value)) & ")", NormalFontBold, Brushes.Black, LeftMargin, m)
                 g.DrawLine(Pens.Black, LeftMargin, m + 13, e.PageBounds.Width - 22, m + 13)
 
                 ' Tipus picks the layout. Types 0 and 1 both list contributions by period, type 3
@@ -460,9 +460,9 @@ Public Class clsPrint
 
                     Case 2
                         g.DrawString("Import:", NormalFontBold, Brushes.Black, 40, m + Interline)
-                        g.DrawString(Format(gEmpresa.GetSingleSaldo(TipusElement.RecursFinancer, Element.Attributes("Codi").Value, 4), "#,##0.#0"), NormalFont, Brushes.Black, 145, m + Interline)
+                        g.DrawString(Format(gEmpresa.GetSingleSaldo(TipusElement.RecursFinancer, Element.Attributes("Codi").Value, TipusValor.RecFinCobrament), "#,##0.#0"), NormalFont, Brushes.Black, 145, m + Interline)
                         g.DrawString("Periode:", NormalFontBold, Brushes.Black, 40, m + 28)
-                        g.DrawString(gEmpresa.GetSinglePeriode(TipusElement.RecursFinancer, Element.Attributes("Codi").Value, 4), NormalFont, Brushes.Black, 145, m + 28)
+                        g.DrawString(gEmpresa.GetSinglePeriode(TipusElement.RecursFinancer, Element.Attributes("Codi").Value, TipusValor.RecFinCobrament), NormalFont, Brushes.Black, 145, m + 28)
                         If (m + 42) > j Then j = (m + 28)
 
                         k = 1 : i = 290
@@ -483,9 +483,9 @@ Public Class clsPrint
 
                     Case 3
                         g.DrawString("Import:", NormalFontBold, Brushes.Black, 40, m + Interline)
-                        g.DrawString(Format(gEmpresa.GetSingleSaldo(TipusElement.RecursFinancer, Element.Attributes("Codi").Value, 4), "#,##0.#0"), NormalFont, Brushes.Black, 145, m + Interline)
+                        g.DrawString(Format(gEmpresa.GetSingleSaldo(TipusElement.RecursFinancer, Element.Attributes("Codi").Value, TipusValor.RecFinCobrament), "#,##0.#0"), NormalFont, Brushes.Black, 145, m + Interline)
                         g.DrawString("Periode:", NormalFontBold, Brushes.Black, 40, m + 28)
-                        g.DrawString(gEmpresa.GetSinglePeriode(TipusElement.RecursFinancer, Element.Attributes("Codi").Value, 4), NormalFont, Brushes.Black, 145, m + 28)
+                        g.DrawString(gEmpresa.GetSinglePeriode(TipusElement.RecursFinancer, Element.Attributes("Codi").Value, TipusValor.RecFinCobrament), NormalFont, Brushes.Black, 145, m + 28)
                         g.DrawString("Anys amort.:", NormalFontBold, Brushes.Black, 40, m + 42)
                         g.DrawString(CStr(RecursFinancer.Anys), NormalFont, Brushes.Black, 145, m + 42)
                         g.DrawString("Interès anual:", NormalFontBold, Brushes.Black, 40, m + 56)
@@ -529,9 +529,9 @@ Public Class clsPrint
 
                     Case 4
                         g.DrawString("Pagament:", NormalFontBold, Brushes.Black, 40, m + Interline)
-                        g.DrawString(Format(gEmpresa.GetSingleSaldo(TipusElement.RecursFinancer, Element.Attributes("Codi").Value, 3), "#,##0.#0"), NormalFont, Brushes.Black, 145, m + Interline)
+                        g.DrawString(Format(gEmpresa.GetSingleSaldo(TipusElement.RecursFinancer, Element.Attributes("Codi").Value, TipusValor.RecFinPagament), "#,##0.#0"), NormalFont, Brushes.Black, 145, m + Interline)
                         g.DrawString("Periode:", NormalFontBold, Brushes.Black, 40, m + 28)
-                        g.DrawString(gEmpresa.GetSinglePeriode(TipusElement.RecursFinancer, Element.Attributes("Codi").Value, 3), NormalFont, Brushes.Black, 145, m + 28)
+                        g.DrawString(gEmpresa.GetSinglePeriode(TipusElement.RecursFinancer, Element.Attributes("Codi").Value, TipusValor.RecFinPagament), NormalFont, Brushes.Black, 145, m + 28)
                         If (m + 42) > j Then j = (m + 28)
 
                         k = 1 : i = 290
@@ -570,7 +570,7 @@ Public Class clsPrint
                 End If
             Next
 
-            g.DrawString("Resum Recursos Financers", NormalFontBold, Brushes.Black, 25, m)
+            g.DrawString("Resum Recursos Financers", NormalFontBold, Brushes.Black, LeftMargin, m)
             g.DrawLine(Pens.Black, LeftMargin, m + 13, e.PageBounds.Width - 22, m + 13)
             g.DrawString("Cobraments:", NormalFontBold, Brushes.Black, 40, m + 42)
             g.DrawString("Pagaments:", NormalFontBold, Brushes.Black, 40, m + 56)
@@ -634,19 +634,19 @@ Public Class clsPrint
                 j = 0
                 Element = CType(gEmpresa.Compres.ChildNodes.Item(c), XmlElement)
                 Compra = New clsCompra(Element)
-                g.DrawString(Element.Attributes("Descripcio").Value, NormalFontBold, Brushes.Black, 25, m)
+                g.DrawString(Element.Attributes("Descripcio").Value, NormalFontBold, Brushes.Black, LeftMargin, m)
                 g.DrawLine(Pens.Black, LeftMargin, m + 13, e.PageBounds.Width - 22, m + 13)
 
                 g.DrawString("Valor:", NormalFontBold, Brushes.Black, 40, m + Interline)
-                g.DrawString(Format(gEmpresa.GetSingleSaldo(TipusElement.Compra, Element.Attributes("Codi").Value, 13), "#,##0.#0"), NormalFont, Brushes.Black, 145, m + Interline)
+                g.DrawString(Format(gEmpresa.GetSingleSaldo(TipusElement.Compra, Element.Attributes("Codi").Value, TipusValor.CompraValor), "#,##0.#0"), NormalFont, Brushes.Black, 145, m + Interline)
                 g.DrawString("% IVA:", NormalFontBold, Brushes.Black, 40, m + 28)
                 g.DrawString(Format(gEmpresa.GetIVA(CInt(Element.Attributes("PorcIVA").Value)), "#,##0.#0"), NormalFont, Brushes.Black, 145, m + 28)
                 g.DrawString("Quota IVA:", NormalFontBold, Brushes.Black, 40, m + 42)
-                g.DrawString(Format(gEmpresa.GetSingleSaldo(TipusElement.Compra, Element.Attributes("Codi").Value, 16), "#,##0.#0"), NormalFont, Brushes.Black, 145, m + 42)
+                g.DrawString(Format(gEmpresa.GetSingleSaldo(TipusElement.Compra, Element.Attributes("Codi").Value, TipusValor.CompraIVA), "#,##0.#0"), NormalFont, Brushes.Black, 145, m + 42)
                 g.DrawString("Valor total:", NormalFontBold, Brushes.Black, 40, m + 56)
-                g.DrawString(Format(gEmpresa.GetSingleSaldo(TipusElement.Compra, Element.Attributes("Codi").Value, 14), "#,##0.#0"), NormalFont, Brushes.Black, 145, m + 56)
+                g.DrawString(Format(gEmpresa.GetSingleSaldo(TipusElement.Compra, Element.Attributes("Codi").Value, TipusValor.CompraValorIVA), "#,##0.#0"), NormalFont, Brushes.Black, 145, m + 56)
                 g.DrawString("Per. adquisició:", NormalFontBold, Brushes.Black, 40, m + 70)
-                g.DrawString(gEmpresa.GetSinglePeriode(TipusElement.Compra, Element.Attributes("Codi").Value, 13), NormalFont, Brushes.Black, 145, m + 70)
+                g.DrawString(gEmpresa.GetSinglePeriode(TipusElement.Compra, Element.Attributes("Codi").Value, TipusValor.CompraValor), NormalFont, Brushes.Black, 145, m + 70)
                 If (m + 70) > j Then j = (m + 70)
 
                 l = 1 : i = 290
@@ -682,7 +682,7 @@ Public Class clsPrint
                 Exit Sub
             End If
 
-            g.DrawString("Resum compres", NormalFontBold, Brushes.Black, 25, m)
+            g.DrawString("Resum compres", NormalFontBold, Brushes.Black, LeftMargin, m)
             g.DrawLine(Pens.Black, LeftMargin, m + 13, e.PageBounds.Width - 22, m + 13)
             g.DrawString("Valor compres:", NormalFontBold, Brushes.Black, 40, m + 42)
             g.DrawString("IVA compres:", NormalFontBold, Brushes.Black, 40, m + 56)
@@ -768,19 +768,19 @@ Public Class clsPrint
                 j = 0
                 Element = CType(gEmpresa.Vendes.ChildNodes.Item(c), XmlElement)
                 Venda = New clsVenda(Element)
-                g.DrawString(Element.Attributes("Descripcio").Value, NormalFontBold, Brushes.Black, 25, m)
+                g.DrawString(Element.Attributes("Descripcio").Value, NormalFontBold, Brushes.Black, LeftMargin, m)
                 g.DrawLine(Pens.Black, LeftMargin, m + 13, e.PageBounds.Width - 22, m + 13)
 
                 g.DrawString("Valor:", NormalFontBold, Brushes.Black, 40, m + Interline)
-                g.DrawString(Format(gEmpresa.GetSingleSaldo(TipusElement.Venda, Element.Attributes("Codi").Value, 17), "#,##0.#0"), NormalFont, Brushes.Black, 145, m + Interline)
+                g.DrawString(Format(gEmpresa.GetSingleSaldo(TipusElement.Venda, Element.Attributes("Codi").Value, TipusValor.VendaValor), "#,##0.#0"), NormalFont, Brushes.Black, 145, m + Interline)
                 g.DrawString("% IVA:", NormalFontBold, Brushes.Black, 40, m + 28)
                 g.DrawString(Format(gEmpresa.GetIVA(CInt(Element.Attributes("PorcIVA").Value)), "#,##0.#0"), NormalFont, Brushes.Black, 145, m + 28)
                 g.DrawString("Quota IVA:", NormalFontBold, Brushes.Black, 40, m + 42)
-                g.DrawString(Format(gEmpresa.GetSingleSaldo(TipusElement.Venda, Element.Attributes("Codi").Value, 20), "#,##0.#0"), NormalFont, Brushes.Black, 145, m + 42)
+                g.DrawString(Format(gEmpresa.GetSingleSaldo(TipusElement.Venda, Element.Attributes("Codi").Value, TipusValor.VendaIVA), "#,##0.#0"), NormalFont, Brushes.Black, 145, m + 42)
                 g.DrawString("Valor total:", NormalFontBold, Brushes.Black, 40, m + 56)
-                g.DrawString(Format(gEmpresa.GetSingleSaldo(TipusElement.Venda, Element.Attributes("Codi").Value, 18), "#,##0.#0"), NormalFont, Brushes.Black, 145, m + 56)
+                g.DrawString(Format(gEmpresa.GetSingleSaldo(TipusElement.Venda, Element.Attributes("Codi").Value, TipusValor.VendaValorIVA), "#,##0.#0"), NormalFont, Brushes.Black, 145, m + 56)
                 g.DrawString("Per. adquisició:", NormalFontBold, Brushes.Black, 40, m + 70)
-                g.DrawString(gEmpresa.GetSinglePeriode(TipusElement.Venda, Element.Attributes("Codi").Value, 17), NormalFont, Brushes.Black, 145, m + 70)
+                g.DrawString(gEmpresa.GetSinglePeriode(TipusElement.Venda, Element.Attributes("Codi").Value, TipusValor.VendaValor), NormalFont, Brushes.Black, 145, m + 70)
                 If (m + 70) > j Then j = (m + 70)
 
                 l = 1 : i = 290
@@ -815,7 +815,7 @@ Public Class clsPrint
                 Exit Sub
             End If
 
-            g.DrawString("Resum vendes", NormalFontBold, Brushes.Black, 25, m)
+            g.DrawString("Resum vendes", NormalFontBold, Brushes.Black, LeftMargin, m)
             g.DrawLine(Pens.Black, LeftMargin, m + 13, e.PageBounds.Width - 22, m + 13)
             g.DrawString("Valor vendes:", NormalFontBold, Brushes.Black, 40, m + 42)
             g.DrawString("IVA vendes:", NormalFontBold, Brushes.Black, 40, m + 56)
@@ -887,7 +887,7 @@ Public Class clsPrint
                 j = 0
                 Element = CType(gEmpresa.AltresDespeses.ChildNodes.Item(c), XmlElement)
                 AltraDespesa = New clsAltraDespesa(Element)
-                g.DrawString(Element.Attributes("Descripcio").Value, NormalFontBold, Brushes.Black, 25, l)
+                g.DrawString(Element.Attributes("Descripcio").Value, NormalFontBold, Brushes.Black, LeftMargin, l)
                 g.DrawLine(Pens.Black, LeftMargin, l + 13, e.PageBounds.Width - 22, l + 13)
 
                 g.DrawString("Tipus:", NormalFontBold, Brushes.Black, 40, l + Interline)
@@ -928,7 +928,7 @@ Public Class clsPrint
                 Exit Sub
             End If
 
-            g.DrawString("Resum altres despeses", NormalFontBold, Brushes.Black, 25, l)
+            g.DrawString("Resum altres despeses", NormalFontBold, Brushes.Black, LeftMargin, l)
             g.DrawLine(Pens.Black, LeftMargin, l + 13, e.PageBounds.Width - 22, l + 13)
             g.DrawString("Valor despeses:", NormalFontBold, Brushes.Black, 40, l + 42)
             g.DrawString("IVA despeses:", NormalFontBold, Brushes.Black, 40, l + 56)
@@ -1002,7 +1002,7 @@ Public Class clsPrint
                 k = 0
                 Element = CType(gEmpresa.RecursosHumans.ChildNodes.Item(i), XmlElement)
                 RecursHuma = New clsRecursHuma(Element)
-                g.DrawString(Element.Attributes("Descripcio").Value, NormalFontBold, Brushes.Black, 25, m)
+                g.DrawString(Element.Attributes("Descripcio").Value, NormalFontBold, Brushes.Black, LeftMargin, m)
                 g.DrawLine(Pens.Black, LeftMargin, m + 13, e.PageBounds.Width - 22, m + 13)
 
                 g.DrawString("Tipus:", NormalFontBold, Brushes.Black, 40, m + Interline)
@@ -1077,7 +1077,7 @@ Public Class clsPrint
                 Exit Sub
             End If
 
-            g.DrawString("Resum recursos humans", NormalFontBold, Brushes.Black, 25, m)
+            g.DrawString("Resum recursos humans", NormalFontBold, Brushes.Black, LeftMargin, m)
             g.DrawLine(Pens.Black, LeftMargin, m + 13, e.PageBounds.Width - 22, m + 13)
             g.DrawString("Sou Brut:", NormalFontBold, Brushes.Black, 40, m + 42)
             g.DrawString("Pagues extra:", NormalFontBold, Brushes.Black, 40, m + 56)
@@ -1223,9 +1223,9 @@ Public Class clsPrint
                     If Color IsNot Nothing Then .FillRectangle(Color, 20, m - 2, e.PageBounds.Width - 60, 16) : Color.Dispose()
 
                     If AlternativeText Then
-                        e.Graphics.DrawString(Linia.Text2, Font, Brushes.Black, 25, m)
+                        e.Graphics.DrawString(Linia.Text2, Font, Brushes.Black, LeftMargin, m)
                     Else
-                        e.Graphics.DrawString(Linia.Text, Font, Brushes.Black, 25, m)
+                        e.Graphics.DrawString(Linia.Text, Font, Brushes.Black, LeftMargin, m)
                     End If
                     For i = PrimerPeriode To UltimPeriode
                         ' Zero values are left blank, except on style 3 lines, which show every
@@ -1324,9 +1324,9 @@ Public Class clsPrint
                     If Color IsNot Nothing Then .FillRectangle(Color, 20, m + Interline - 2, e.PageBounds.Width - 60, 16) : Color.Dispose()
 
                     If AlternativeText Then
-                        e.Graphics.DrawString(Linia.Text2, Font, Brushes.Black, 25, m + Interline)
+                        e.Graphics.DrawString(Linia.Text2, Font, Brushes.Black, LeftMargin, m + Interline)
                     Else
-                        e.Graphics.DrawString(Linia.Text, Font, Brushes.Black, 25, m + Interline)
+                        e.Graphics.DrawString(Linia.Text, Font, Brushes.Black, LeftMargin, m + Interline)
                     End If
                     For i = PrimerPeriode To UltimPeriode
                         ' When the range goes past period 11 (Basic and Avançat), each line stops
@@ -1414,9 +1414,9 @@ Public Class clsPrint
 
                     If Color IsNot Nothing Then .FillRectangle(Color, 20, m + Interline - 2, e.PageBounds.Width - 60, 16) : Color.Dispose()
                     If AlternativeText Then
-                        e.Graphics.DrawString(Linia.Text2, Font, Brushes.Black, 25, m + Interline)
+                        e.Graphics.DrawString(Linia.Text2, Font, Brushes.Black, LeftMargin, m + Interline)
                     Else
-                        e.Graphics.DrawString(Linia.Text, Font, Brushes.Black, 25, m + Interline)
+                        e.Graphics.DrawString(Linia.Text, Font, Brushes.Black, LeftMargin, m + Interline)
                     End If
 
                     For i = PrimerPeriode To UltimPeriode
@@ -1525,7 +1525,7 @@ Public Class clsPrint
                         cells(UBound(cells)) = Text
                     Loop
                     Text = Join(cells, vbNewLine)
-                    e.Graphics.DrawString(Text, Font, Brushes.Black, 25, m + Interline)
+                    e.Graphics.DrawString(Text, Font, Brushes.Black, LeftMargin, m + Interline)
                     ' Values sit on the first text line of a wrapped label.
                     For i = PrimerPeriode To UltimPeriode
                         If (Linia.Valors.Saldos(i) <> 0) Or (Linia.Estil = 3) Then

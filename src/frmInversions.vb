@@ -387,7 +387,7 @@ Public Class frmInversions
 
                 id = i + PeriodeInici
 
-                If id > 71 Then 'No hauria de passar mai
+                If id > MAXIMSMESOS - 1 Then 'No hauria de passar mai
                     Exit Sub
                 Else
                     ' Ids up to 11 get one quote each. Later ids are summed in groups of 12 into

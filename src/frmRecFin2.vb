@@ -153,7 +153,7 @@ Public Class frmRecFin2
     Private Sub lnkDelete_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkDelete.LinkClicked
         If FlexGrid.CurrentRow Is Nothing Then Exit Sub
 
-        If MsgBox("Vol eliminar el pagament del periode " & FlexGrid.CurrentRow.Cells(0).Value & "?", 36) = MsgBoxResult.Yes Then
+        If MsgBox("Vol eliminar el pagament del periode " & FlexGrid.CurrentRow.Cells(0).Value & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
             Dim Periode As Integer = CInt(Mid(FlexGrid.CurrentRow.Tag, 2))
 
             ' Clears the whole period, including amounts summed there from several additions.
@@ -176,7 +176,7 @@ Public Class frmRecFin2
             MsgBox("Ha d'omplir la descripció per desar l'inversió.", MsgBoxStyle.Exclamation)
             Exit Sub
         ElseIf Not ImportIgual(txtValor.Text, rec.Pagament) Then
-            If MsgBox("Les devolucions no corresponen al total del préstec. Vol desar-ho igualment?", 36) = MsgBoxResult.No Then Exit Sub
+            If MsgBox("Les devolucions no corresponen al total del préstec. Vol desar-ho igualment?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.No Then Exit Sub
         End If
 
         rec.Descripcio = txtDescripcio.Text
