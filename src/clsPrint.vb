@@ -232,8 +232,8 @@ Public Class clsPrint
         Dim Inversio As clsInversio
         Dim Element As XmlElement
         Dim g As Graphics
-        Dim IVA, QuotaIVA As Decimal
-        Dim AnualTotal, Pagament, Amortitzacio As Decimal
+        Dim IVA, Valor As Decimal
+        Dim ValorTotal, Pagament, Amortitzacio As Decimal
         Try
             PrintHeader(e)
             m = 100
@@ -344,20 +344,18 @@ Public Class clsPrint
                 ' Spaces become line breaks so a two-word period label stacks within its 80-wide
                 ' column.
                 g.DrawString(gPeriodesTextes(i).Replace(" ", vbNewLine), NormalFontBold, Brushes.Black, c, m + Interline)
-                ' The names do not match the rows. QuotaIVA sums Valor and prints under 'Valor
-                ' inversions', and AnualTotal sums ValorIVA and prints under 'Valor total'.
-                QuotaIVA = 0 : IVA = 0 : AnualTotal = 0 : Pagament = 0 : Amortitzacio = 0
+                Valor = 0 : IVA = 0 : ValorTotal = 0 : Pagament = 0 : Amortitzacio = 0
                 For Each Element In gEmpresa.Inversions.ChildNodes
                     Inversio = New clsInversio(Element)
-                    QuotaIVA += Inversio.Valor.Saldos(i)
+                    Valor += Inversio.Valor.Saldos(i)
                     IVA += Inversio.IVA.Saldos(i)
-                    AnualTotal += Inversio.ValorIVA.Saldos(i)
+                    ValorTotal += Inversio.ValorIVA.Saldos(i)
                     Pagament += Inversio.Pagament.Saldos(i)
                     Amortitzacio += Inversio.Amortitzacio.Saldos(i)
                 Next
-                g.DrawString(Format(QuotaIVA, "#,##0.#0"), NormalFont, Brushes.Black, c, m + 42)
+                g.DrawString(Format(Valor, "#,##0.#0"), NormalFont, Brushes.Black, c, m + 42)
                 g.DrawString(Format(IVA, "#,##0.#0"), NormalFont, Brushes.Black, c, m + 56)
-                g.DrawString(Format(AnualTotal, "#,##0.#0"), NormalFont, Brushes.Black, c, m + 70)
+                g.DrawString(Format(ValorTotal, "#,##0.#0"), NormalFont, Brushes.Black, c, m + 70)
                 g.DrawString(Format(Pagament, "#,##0.#0"), NormalFont, Brushes.Black, c, m + 84)
                 g.DrawString(Format(Amortitzacio, "#,##0.#0"), NormalFont, Brushes.Black, c, m + 98)
             Next
@@ -373,18 +371,18 @@ Public Class clsPrint
                 If gEmpresa.Mode <> ModeVisual.Avançat And i > 12 Then Exit For
                 c = 155 + (80 * (i - 12))
                 g.DrawString(gPeriodesTextes(i).Replace(" ", vbNewLine), NormalFontBold, Brushes.Black, c, m + Interline)
-                QuotaIVA = 0 : IVA = 0 : AnualTotal = 0 : Pagament = 0 : Amortitzacio = 0
+                Valor = 0 : IVA = 0 : ValorTotal = 0 : Pagament = 0 : Amortitzacio = 0
                 For Each Element In gEmpresa.Inversions.ChildNodes
                     Inversio = New clsInversio(Element)
-                    QuotaIVA += Inversio.Valor.Saldos(i)
+                    Valor += Inversio.Valor.Saldos(i)
                     IVA += Inversio.IVA.Saldos(i)
-                    AnualTotal += Inversio.ValorIVA.Saldos(i)
+                    ValorTotal += Inversio.ValorIVA.Saldos(i)
                     Pagament += Inversio.Pagament.Saldos(i)
                     Amortitzacio += Inversio.Amortitzacio.Saldos(i)
                 Next
-                g.DrawString(Format(QuotaIVA, "#,##0.#0"), NormalFont, Brushes.Black, c, m + 28)
+                g.DrawString(Format(Valor, "#,##0.#0"), NormalFont, Brushes.Black, c, m + 28)
                 g.DrawString(Format(IVA, "#,##0.#0"), NormalFont, Brushes.Black, c, m + 42)
-                g.DrawString(Format(AnualTotal, "#,##0.#0"), NormalFont, Brushes.Black, c, m + 56)
+                g.DrawString(Format(ValorTotal, "#,##0.#0"), NormalFont, Brushes.Black, c, m + 56)
                 g.DrawString(Format(Pagament, "#,##0.#0"), NormalFont, Brushes.Black, c, m + 70)
                 g.DrawString(Format(Amortitzacio, "#,##0.#0"), NormalFont, Brushes.Black, c, m + 84)
             Next
@@ -407,7 +405,7 @@ Public Class clsPrint
         Dim Element As XmlElement
         Dim RecursFinancer As clsRecursFinancer
         Dim g As Graphics
-        Dim AnualTotal As Decimal
+        Dim Cobrament As Decimal
         Dim Pagament As Decimal
         Try
             PrintHeader(e)
@@ -577,13 +575,13 @@ Public Class clsPrint
             For c = 0 To 11
                 i = 155 + (80 * c)
                 g.DrawString(gPeriodesTextes(c).Replace(" ", vbNewLine), NormalFontBold, Brushes.Black, i, m + Interline)
-                AnualTotal = 0 : Pagament = 0
+                Cobrament = 0 : Pagament = 0
                 For Each Element In gEmpresa.RecursosFinancers.ChildNodes
                     RecursFinancer = New clsRecursFinancer(Element)
-                    AnualTotal += RecursFinancer.Cobrament.Saldos(c)
+                    Cobrament += RecursFinancer.Cobrament.Saldos(c)
                     Pagament += RecursFinancer.Pagament.Saldos(c)
                 Next
-                g.DrawString(Format(AnualTotal, "#,##0.#0"), NormalFont, Brushes.Black, i, m + 42)
+                g.DrawString(Format(Cobrament, "#,##0.#0"), NormalFont, Brushes.Black, i, m + 42)
                 g.DrawString(Format(Pagament, "#,##0.#0"), NormalFont, Brushes.Black, i, m + 56)
             Next
             ' The second row block starts 70 below, past the 'Pagaments' row at m + 56.
@@ -594,13 +592,13 @@ Public Class clsPrint
                 If gEmpresa.Mode <> ModeVisual.Avançat And c > 12 Then Exit For
                 i = 155 + (80 * (c - 12))
                 g.DrawString(gPeriodesTextes(c).Replace(" ", vbNewLine), NormalFontBold, Brushes.Black, i, m + Interline)
-                AnualTotal = 0 : Pagament = 0
+                Cobrament = 0 : Pagament = 0
                 For Each Element In gEmpresa.RecursosFinancers.ChildNodes
                     RecursFinancer = New clsRecursFinancer(Element)
-                    AnualTotal += RecursFinancer.Cobrament.Saldos(c)
+                    Cobrament += RecursFinancer.Cobrament.Saldos(c)
                     Pagament += RecursFinancer.Pagament.Saldos(c)
                 Next
-                g.DrawString(Format(AnualTotal, "#,##0.#0"), NormalFont, Brushes.Black, i, m + 28)
+                g.DrawString(Format(Cobrament, "#,##0.#0"), NormalFont, Brushes.Black, i, m + 28)
                 g.DrawString(Format(Pagament, "#,##0.#0"), NormalFont, Brushes.Black, i, m + 42)
             Next
 
@@ -622,7 +620,6 @@ Public Class clsPrint
         Dim g As Graphics
         Dim Valor As Decimal
         Dim IVA As Decimal
-        Dim QuotaIVA As Decimal
         Dim ValorTotal As Decimal
         Dim Pagament As Decimal
         Dim Stock As clsStock
@@ -691,18 +688,17 @@ Public Class clsPrint
             For l = 0 To 11
                 i = 155 + (80 * l)
                 g.DrawString(gPeriodesTextes(l).Replace(" ", vbNewLine), NormalFontBold, Brushes.Black, i, m + Interline)
-                Valor = 0 : IVA = 0 : ValorTotal = 0 : Pagament = 0 : QuotaIVA = 0
+                Valor = 0 : IVA = 0 : ValorTotal = 0 : Pagament = 0
                 For Each Element In gEmpresa.Compres.ChildNodes
                     Compra = New clsCompra(Element)
                     Valor += Compra.Valor.Saldos(l)
                     IVA += Compra.IVA.Saldos(l)
-                    ' QuotaIVA sums ValorIVA here and prints in the 'Valor total' row.
-                    QuotaIVA += Compra.ValorIVA.Saldos(l)
+                    ValorTotal += Compra.ValorIVA.Saldos(l)
                     Pagament += Compra.Pagament.Saldos(l)
                 Next
                 g.DrawString(Format(Valor, "#,##0.#0"), NormalFont, Brushes.Black, i, m + 42)
                 g.DrawString(Format(IVA, "#,##0.#0"), NormalFont, Brushes.Black, i, m + 56)
-                g.DrawString(Format(QuotaIVA, "#,##0.#0"), NormalFont, Brushes.Black, i, m + 70)
+                g.DrawString(Format(ValorTotal, "#,##0.#0"), NormalFont, Brushes.Black, i, m + 70)
                 g.DrawString(Format(Pagament, "#,##0.#0"), NormalFont, Brushes.Black, i, m + 84)
             Next
             ' The second row block starts 98 below, past the first block's last row at m + 84.
@@ -723,17 +719,17 @@ Public Class clsPrint
                 If gEmpresa.Mode <> ModeVisual.Avançat And l > 12 Then Exit For
                 i = 155 + (80 * (l - 12))
                 g.DrawString(gPeriodesTextes(l).Replace(" ", vbNewLine), NormalFontBold, Brushes.Black, i, m + Interline)
-                Valor = 0 : IVA = 0 : QuotaIVA = 0 : Pagament = 0
+                Valor = 0 : IVA = 0 : Pagament = 0
                 For Each Element In gEmpresa.Compres.ChildNodes
                     Compra = New clsCompra(Element)
                     Valor += Compra.Valor.Saldos(l)
                     IVA += Compra.IVA.Saldos(l)
-                    QuotaIVA += Compra.ValorIVA.Saldos(l)
+                    ValorTotal += Compra.ValorIVA.Saldos(l)
                     Pagament += Compra.Pagament.Saldos(l)
                 Next
                 g.DrawString(Format(Valor, "#,##0.#0"), NormalFont, Brushes.Black, i, m + 28)
                 g.DrawString(Format(IVA, "#,##0.#0"), NormalFont, Brushes.Black, i, m + 42)
-                g.DrawString(Format(QuotaIVA, "#,##0.#0"), NormalFont, Brushes.Black, i, m + 56)
+                g.DrawString(Format(ValorTotal, "#,##0.#0"), NormalFont, Brushes.Black, i, m + 56)
                 g.DrawString(Format(Pagament, "#,##0.#0"), NormalFont, Brushes.Black, i, m + 70)
                 g.DrawString(Format(Stock.Stock.Saldos(l), "#,##0.#0"), NormalFont, Brushes.Black, i, m + 84)
             Next
@@ -757,7 +753,6 @@ Public Class clsPrint
         Dim g As Graphics
         Dim Valor As Decimal
         Dim IVA As Decimal
-        Dim QuotaIVA As Decimal
         Dim ValorTotal As Decimal
         Dim Cobrament As Decimal
         Try
@@ -824,17 +819,17 @@ Public Class clsPrint
             For k = 0 To 11
                 i = 155 + (80 * k)
                 g.DrawString(gPeriodesTextes(k).Replace(" ", vbNewLine), NormalFontBold, Brushes.Black, i, m + Interline)
-                Valor = 0 : IVA = 0 : ValorTotal = 0 : Cobrament = 0 : QuotaIVA = 0
+                Valor = 0 : IVA = 0 : ValorTotal = 0 : Cobrament = 0
                 For Each Element In gEmpresa.Vendes.ChildNodes
                     Venda = New clsVenda(Element)
                     Valor += Venda.Valor.Saldos(k)
                     IVA += Venda.IVA.Saldos(k)
-                    QuotaIVA += Venda.ValorIVA.Saldos(k)
+                    ValorTotal += Venda.ValorIVA.Saldos(k)
                     Cobrament += Venda.Cobrament.Saldos(k)
                 Next
                 g.DrawString(Format(Valor, "#,##0.#0"), NormalFont, Brushes.Black, i, m + 42)
                 g.DrawString(Format(IVA, "#,##0.#0"), NormalFont, Brushes.Black, i, m + 56)
-                g.DrawString(Format(QuotaIVA, "#,##0.#0"), NormalFont, Brushes.Black, i, m + 70)
+                g.DrawString(Format(ValorTotal, "#,##0.#0"), NormalFont, Brushes.Black, i, m + 70)
                 g.DrawString(Format(Cobrament, "#,##0.#0"), NormalFont, Brushes.Black, i, m + 84)
             Next
             m += 98
@@ -846,17 +841,17 @@ Public Class clsPrint
                 If gEmpresa.Mode <> ModeVisual.Avançat And k > 12 Then Exit For
                 i = 155 + (80 * (k - 12))
                 g.DrawString(gPeriodesTextes(k).Replace(" ", vbNewLine), NormalFontBold, Brushes.Black, i, m + Interline)
-                Valor = 0 : IVA = 0 : Cobrament = 0 : QuotaIVA = 0
+                Valor = 0 : IVA = 0 : Cobrament = 0
                 For Each Element In gEmpresa.Vendes.ChildNodes
                     Venda = New clsVenda(Element)
                     Valor += Venda.Valor.Saldos(k)
                     IVA += Venda.IVA.Saldos(k)
-                    QuotaIVA += Venda.ValorIVA.Saldos(k)
+                    ValorTotal += Venda.ValorIVA.Saldos(k)
                     Cobrament += Venda.Cobrament.Saldos(k)
                 Next
                 g.DrawString(Format(Valor, "#,##0.#0"), NormalFont, Brushes.Black, i, m + 28)
                 g.DrawString(Format(IVA, "#,##0.#0"), NormalFont, Brushes.Black, i, m + 42)
-                g.DrawString(Format(QuotaIVA, "#,##0.#0"), NormalFont, Brushes.Black, i, m + 56)
+                g.DrawString(Format(ValorTotal, "#,##0.#0"), NormalFont, Brushes.Black, i, m + 56)
                 g.DrawString(Format(Cobrament, "#,##0.#0"), NormalFont, Brushes.Black, i, m + 70)
             Next
 
@@ -936,18 +931,16 @@ Public Class clsPrint
             For j = 0 To 11
                 i = 155 + (80 * j)
                 g.DrawString(gPeriodesTextes(j).Replace(" ", vbNewLine), NormalFontBold, Brushes.Black, i, l + Interline)
-                ' ValorTotal sums Valor and prints in the 'Valor despeses' row, and Valor sums
-                ' ValorIVA and prints under 'Valor total'.
-                ValorTotal = 0 : IVA = 0 : Valor = 0
+                Valor = 0 : IVA = 0 : ValorTotal = 0
                 For Each Element In gEmpresa.AltresDespeses.ChildNodes
                     AltraDespesa = New clsAltraDespesa(Element)
-                    ValorTotal += AltraDespesa.Valor.Saldos(j)
+                    Valor += AltraDespesa.Valor.Saldos(j)
                     IVA += AltraDespesa.IVA.Saldos(j)
-                    Valor += AltraDespesa.ValorIVA.Saldos(j)
+                    ValorTotal += AltraDespesa.ValorIVA.Saldos(j)
                 Next
-                g.DrawString(Format(ValorTotal, "#,##0.#0"), NormalFont, Brushes.Black, i, l + 42)
+                g.DrawString(Format(Valor, "#,##0.#0"), NormalFont, Brushes.Black, i, l + 42)
                 g.DrawString(Format(IVA, "#,##0.#0"), NormalFont, Brushes.Black, i, l + 56)
-                g.DrawString(Format(Valor, "#,##0.#0"), NormalFont, Brushes.Black, i, l + 70)
+                g.DrawString(Format(ValorTotal, "#,##0.#0"), NormalFont, Brushes.Black, i, l + 70)
             Next
             l += 98
             g.DrawString("Valor despeses:", NormalFontBold, Brushes.Black, 40, l + 28)
@@ -957,16 +950,16 @@ Public Class clsPrint
                 If gEmpresa.Mode <> ModeVisual.Avançat And j > 12 Then Exit For
                 i = 155 + (80 * (j - 12))
                 g.DrawString(gPeriodesTextes(j).Replace(" ", vbNewLine), NormalFontBold, Brushes.Black, i, l + Interline)
-                ValorTotal = 0 : IVA = 0 : Valor = 0
+                Valor = 0 : IVA = 0 : ValorTotal = 0
                 For Each Element In gEmpresa.AltresDespeses.ChildNodes
                     AltraDespesa = New clsAltraDespesa(Element)
-                    ValorTotal += AltraDespesa.Valor.Saldos(j)
+                    Valor += AltraDespesa.Valor.Saldos(j)
                     IVA += AltraDespesa.IVA.Saldos(j)
-                    Valor += AltraDespesa.ValorIVA.Saldos(j)
+                    ValorTotal += AltraDespesa.ValorIVA.Saldos(j)
                 Next
-                g.DrawString(Format(ValorTotal, "#,##0.#0"), NormalFont, Brushes.Black, i, l + 28)
+                g.DrawString(Format(Valor, "#,##0.#0"), NormalFont, Brushes.Black, i, l + 28)
                 g.DrawString(Format(IVA, "#,##0.#0"), NormalFont, Brushes.Black, i, l + 42)
-                g.DrawString(Format(Valor, "#,##0.#0"), NormalFont, Brushes.Black, i, l + 56)
+                g.DrawString(Format(ValorTotal, "#,##0.#0"), NormalFont, Brushes.Black, i, l + 56)
             Next
 
             g = Nothing
@@ -992,8 +985,8 @@ Public Class clsPrint
         Dim Despesa As Decimal
         Dim Pagament As Decimal
         Dim Creditor As Decimal
-        Dim SegurLiquidatiu As String
-        Dim SegurInici As String
+        Dim FiContracte As String
+        Dim IniciContracte As String
         Try
             PrintHeader(e)
             m = 100
@@ -1020,13 +1013,13 @@ Public Class clsPrint
                 End If
                 ' MesInici and AnyInici are printed plus one, while MesFinal and AnyFinal are
                 ' printed as stored.
-                SegurInici = "Mes " & CStr(CDbl(Element.Attributes("MesInici").Value) + 1) & " d'Any " & CStr(CDbl(Element.Attributes("AnyInici").Value) + 1)
+                IniciContracte = "Mes " & CStr(CDbl(Element.Attributes("MesInici").Value) + 1) & " d'Any " & CStr(CDbl(Element.Attributes("AnyInici").Value) + 1)
                 ' An AnyFinal of 0 converts to False and prints '-' for the contract end.
-                If CDbl(Element.Attributes("AnyFinal").Value) Then SegurLiquidatiu = "Mes " & Element.Attributes("MesFinal").Value & " d'Any " & Element.Attributes("AnyFinal").Value Else SegurLiquidatiu = "-"
+                If CDbl(Element.Attributes("AnyFinal").Value) Then FiContracte = "Mes " & Element.Attributes("MesFinal").Value & " d'Any " & Element.Attributes("AnyFinal").Value Else FiContracte = "-"
                 g.DrawString("Inici Contracte:", NormalFontBold, Brushes.Black, 40, m + 56)
-                g.DrawString(SegurInici, NormalFont, Brushes.Black, 165, m + 56)
+                g.DrawString(IniciContracte, NormalFont, Brushes.Black, 165, m + 56)
                 g.DrawString("Fi Contracte:", NormalFontBold, Brushes.Black, 40, m + 70)
-                g.DrawString(SegurLiquidatiu, NormalFont, Brushes.Black, 165, m + 70)
+                g.DrawString(FiContracte, NormalFont, Brushes.Black, 165, m + 70)
                 g.DrawString("Prorrateig p. extres:", NormalFontBold, Brushes.Black, 40, m + 84)
                 g.DrawString(IIf(RecursHuma.TipusPagaExtra = 0, "No", "Si") & " " & gPeriodesTextes(RecursHuma.AnyFinal), NormalFont, Brushes.Black, 165, m + 84)
                 If (m + 84) > k Then k = (m + 84)
