@@ -101,46 +101,46 @@ Public Class clsAltraDespesa
             mNode.Attributes("Tipus").Value = Tipus
             mNode.Attributes("PorcIVA").Value = PorcIVA
 
-            Dim vNom As String
+            Dim vCompte As String
             ' Tipus values not listed below keep account "000".
-            vNom = "000"
+            vCompte = "000"
 
             Select Case Tipus
 
                 Case 0
-                    vNom = "623"
+                    vCompte = "623"
                 Case 2
-                    vNom = "621"
+                    vCompte = "621"
                 Case 4
-                    vNom = "628"
+                    vCompte = "628"
                 Case 6
-                    vNom = "631"
+                    vCompte = "631"
                 Case 7
-                    vNom = "631"
+                    vCompte = "631"
                 Case 8
-                    vNom = "625"
+                    vCompte = "625"
                 Case 9
-                    vNom = "629"
+                    vCompte = "629"
                 Case 10
-                    vNom = "629"
+                    vCompte = "629"
                 Case 12
-                    vNom = "607"
+                    vCompte = "607"
                 Case 13
-                    vNom = "607"
+                    vCompte = "607"
                 Case 14
-                    vNom = "607"
+                    vCompte = "607"
                 Case 15
-                    vNom = "629"
+                    vCompte = "629"
                 Case 17
-                    vNom = "627"
+                    vCompte = "627"
                 Case 18
-                    vNom = "624"
+                    vCompte = "624"
                 Case 19
-                    vNom = "629"
+                    vCompte = "629"
 
             End Select
 
-            Valor.Compte = vNom
+            Valor.Compte = vCompte
             Valor.Signe = Signe.Deure
             Valor.Save(True)
 
@@ -156,7 +156,7 @@ Public Class clsAltraDespesa
             ' 472.
             If gEmpresa.Recarrec Then
 
-                IVA.Compte = vNom
+                IVA.Compte = vCompte
 
             Else
 

@@ -66,13 +66,13 @@ Public Class clsEmpresa
     Private Sub LoadFile()
 
         Dim enc As clsCrypt = New clsCrypt()
-        Dim MFK() As Byte
-        Dim MIV() As Byte
+        Dim Key() As Byte
+        Dim IV() As Byte
 
         Try
-            MFK = enc.CreateKey("<ENCRYPTION_PASSPHRASE>")
-            MIV = enc.CreateIV("<ENCRYPTION_PASSPHRASE>")
-            enc.EncryptOrDecryptFile(mstrFile, mstrDecFile, MFK, MIV, CryptoAction.ActionDecrypt)
+            Key = enc.CreateKey("<ENCRYPTION_PASSPHRASE>")
+            IV = enc.CreateIV("<ENCRYPTION_PASSPHRASE>")
+            enc.EncryptOrDecryptFile(mstrFile, mstrDecFile, Key, IV, CryptoAction.ActionDecrypt)
             enc = Nothing
             'Creem el Document XML
             Data = New Xml.XmlDataDocument
@@ -144,8 +144,8 @@ Public Class clsEmpresa
     Public Sub Save(ByVal ActiveControl As String)
 
         Dim enc As clsCrypt = New clsCrypt()
-        Dim MFK() As Byte
-        Dim MIV() As Byte
+        Dim Key() As Byte
+        Dim IV() As Byte
 
         Try
 
@@ -174,9 +174,9 @@ Public Class clsEmpresa
 
             'Salvem i Encriptem
             Data.Save(mstrDecFile)
-            MFK = enc.CreateKey("<ENCRYPTION_PASSPHRASE>")
-            MIV = enc.CreateIV("<ENCRYPTION_PASSPHRASE>")
-            enc.EncryptOrDecryptFile(mstrDecFile, mstrFile, MFK, MIV, CryptoAction.ActionEncrypt)
+            Key = enc.CreateKey("<ENCRYPTION_PASSPHRASE>")
+            IV = enc.CreateIV("<ENCRYPTION_PASSPHRASE>")
+            enc.EncryptOrDecryptFile(mstrDecFile, mstrFile, Key, IV, CryptoAction.ActionEncrypt)
             My.Computer.FileSystem.DeleteFile(mstrDecFile)
             Me.Canvis = False
 
@@ -517,17 +517,17 @@ Public Class clsEmpresa
 
     Private Function RepeatCompra(ByVal Compra As clsCompra, ByVal Mesos() As Repeticio, ByVal VendaNumRebuts As Integer, ByVal VendaMesosPrimer As Integer, ByVal VendaMesosResta As Integer) As Boolean
 
-        Dim cOrigen As clsCompra = Nothing
+        Dim cRepeticio As clsCompra = Nothing
         Dim MesIni As Integer = -1
         Dim mPeriode As Integer
-        Dim MesOriginal As Integer, AnyOriginal As Integer
-        Dim MesIVA As Integer
+        Dim MesOriginal As Integer, PeriodePagament As Integer
+        Dim MesCompra As Integer
         Dim j As Integer, i As Integer, Mes As Integer
         Try
 
             For j = 0 To gPeriodes.Length - 1
                 If Compra.Valor.Saldos(j) <> 0 Then
-                    MesIVA = j
+                    MesCompra = j
                     Exit For
                 End If
             Next
@@ -539,15 +539,15 @@ Public Class clsEmpresa
                         'Cantem l'any com a Mes!!!
                         Mes = 12 + (i \ 12)
                     End If
-                    If Mes <> MesIVA Then
+                    If Mes <> MesCompra Then
                         If Mes <> MesIni Then
-                            If Not cOrigen Is Nothing Then
-                                cOrigen.Save(VendaNumRebuts, VendaMesosPrimer, VendaMesosResta)
+                            If Not cRepeticio Is Nothing Then
+                                cRepeticio.Save(VendaNumRebuts, VendaMesosPrimer, VendaMesosResta)
                             End If
                             Dim MGuid As Guid = Guid.NewGuid
-                            cOrigen = New clsCompra(MGuid.ToString)
+                            cRepeticio = New clsCompra(MGuid.ToString)
                         End If
-                        With cOrigen
+                        With cRepeticio
                             .Descripcio = Compra.Descripcio
                             .PorcIVA = Compra.PorcIVA
                             .MargeVenda = Compra.MargeVenda
@@ -569,13 +569,13 @@ Public Class clsEmpresa
                                     'Obtenir el mes de la compra
                                     mPeriode = i + (j - MesOriginal)
                                     If mPeriode <= 11 Then
-                                        AnyOriginal = mPeriode
+                                        PeriodePagament = mPeriode
                                     Else
-                                        AnyOriginal = 12 + (mPeriode \ 12)  'Tot i que és l'any, el cantem com a mes
+                                        PeriodePagament = 12 + (mPeriode \ 12)  'Tot i que és l'any, el cantem com a mes
                                     End If
-                                    If AnyOriginal < gPeriodes.Length Then
+                                    If PeriodePagament < gPeriodes.Length Then
                                         MSaldo = .Pagament
-                                        MSaldo.Saldos(AnyOriginal) += Compra.Pagament.Saldos(j) * (1 + (Mesos(i).Increment / 100))
+                                        MSaldo.Saldos(PeriodePagament) += Compra.Pagament.Saldos(j) * (1 + (Mesos(i).Increment / 100))
                                     End If
                                 End If
                             Next
@@ -585,32 +585,32 @@ Public Class clsEmpresa
                 End If
             Next
 
-            If Not cOrigen Is Nothing Then
-                cOrigen.Save(VendaNumRebuts, VendaMesosPrimer, VendaMesosResta)
+            If Not cRepeticio Is Nothing Then
+                cRepeticio.Save(VendaNumRebuts, VendaMesosPrimer, VendaMesosResta)
             End If
 
             Return True
         Catch ex As Exception
             ErrorControl(ex)
         Finally
-            cOrigen = Nothing
+            cRepeticio = Nothing
         End Try
 
     End Function
 
     Private Function RepeatVenda(ByVal Venda As clsVenda, ByVal Mesos() As Repeticio) As Boolean
 
-        Dim vOrigen As clsVenda = Nothing
+        Dim vRepeticio As clsVenda = Nothing
         Dim MesIni As Integer = -1
         Dim mPeriode As Integer
-        Dim MesOriginal As Integer, AnyOriginal As Integer
-        Dim MesIVA As Integer
+        Dim MesOriginal As Integer, PeriodeCobrament As Integer
+        Dim MesVenda As Integer
         Dim j As Integer, i As Integer, Mes As Integer
         Try
 
             For j = 0 To gPeriodes.Length - 1
                 If Venda.Valor.Saldos(j) <> 0 Then
-                    MesIVA = j
+                    MesVenda = j
                     Exit For
                 End If
             Next
@@ -622,15 +622,15 @@ Public Class clsEmpresa
                         'Cantem l'any com a Mes!!!
                         Mes = 12 + (i \ 12)
                     End If
-                    If Mes <> MesIVA Then
+                    If Mes <> MesVenda Then
                         If Mes <> MesIni Then
-                            If Not vOrigen Is Nothing Then
-                                vOrigen.Save()
+                            If Not vRepeticio Is Nothing Then
+                                vRepeticio.Save()
                             End If
                             Dim MGuid As Guid = Guid.NewGuid
-                            vOrigen = New clsVenda(MGuid.ToString)
+                            vRepeticio = New clsVenda(MGuid.ToString)
                         End If
-                        With vOrigen
+                        With vRepeticio
                             .Descripcio = Venda.Descripcio
                             .PorcIVA = Venda.PorcIVA
                             Dim MSaldo As clsSaldo
@@ -651,13 +651,13 @@ Public Class clsEmpresa
                                     'Obtenir el mes de la compra
                                     mPeriode = i + (j - MesOriginal)
                                     If mPeriode <= 11 Then
-                                        AnyOriginal = mPeriode
+                                        PeriodeCobrament = mPeriode
                                     Else
-                                        AnyOriginal = 12 + (mPeriode \ 12)  'Tot i que és l'any, el cantem com a mes
+                                        PeriodeCobrament = 12 + (mPeriode \ 12)  'Tot i que és l'any, el cantem com a mes
                                     End If
-                                    If AnyOriginal < gPeriodes.Length Then
+                                    If PeriodeCobrament < gPeriodes.Length Then
                                         MSaldo = .Cobrament
-                                        MSaldo.Saldos(AnyOriginal) += Venda.Cobrament.Saldos(j) * (1 + (Mesos(i).Increment / 100))
+                                        MSaldo.Saldos(PeriodeCobrament) += Venda.Cobrament.Saldos(j) * (1 + (Mesos(i).Increment / 100))
                                     End If
                                 End If
                             Next
@@ -667,15 +667,15 @@ Public Class clsEmpresa
                 End If
             Next
 
-            If Not vOrigen Is Nothing Then
-                vOrigen.Save()
+            If Not vRepeticio Is Nothing Then
+                vRepeticio.Save()
             End If
 
             Return True
         Catch ex As Exception
             ErrorControl(ex)
         Finally
-            vOrigen = Nothing
+            vRepeticio = Nothing
         End Try
 
     End Function

@@ -72,8 +72,8 @@ Public Class clsInversio
     Public Sub Save()
         Dim xAtt As Xml.XmlAttribute
 
-        Dim TAV As Decimal
-        Dim VNB As Decimal
+        Dim SaldoProveidor As Decimal
+        Dim AmortitzacioAcum As Decimal
 
         Try
             ' A node with no attributes has never been saved, so it is appended to Inversions
@@ -134,17 +134,18 @@ Public Class clsInversio
             Amortitzacio.Save()
 
             ' Period 12 holds the yearly figure and is skipped, so the running totals go from
-            ' period 11 straight to 13. TAV is the supplier balance: value with VAT bought so
-            ' far minus payments so far. For example, 1210 bought in period 0 and 605 paid in
-            ' period 1 give 1210 and then 605. VNB adds up depreciation in the same way.
+            ' period 11 straight to 13. SaldoProveidor is the supplier balance: value with VAT
+            ' bought so far minus payments so far. For example, 1210 bought in period 0 and 605
+            ' paid in period 1 give 1210 and then 605. AmortitzacioAcum adds up depreciation in
+            ' the same way.
             For I As Integer = 0 To gPeriodes.Length - 1
                 If I <> 12 Then
-                    TAV = TAV + ValorIVA.Saldos(I)
-                    TAV = TAV - Pagament.Saldos(I)
-                    Proveidor.Saldos(I) = TAV
+                    SaldoProveidor = SaldoProveidor + ValorIVA.Saldos(I)
+                    SaldoProveidor = SaldoProveidor - Pagament.Saldos(I)
+                    Proveidor.Saldos(I) = SaldoProveidor
 
-                    VNB = VNB + Amortitzacio.Saldos(I)
-                    AmortitzacioAcumulada.Saldos(I) = VNB
+                    AmortitzacioAcum = AmortitzacioAcum + Amortitzacio.Saldos(I)
+                    AmortitzacioAcumulada.Saldos(I) = AmortitzacioAcum
                 End If
             Next
             ' Both are balances, not flows, so the yearly column repeats the period 11 closing

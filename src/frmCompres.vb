@@ -258,19 +258,19 @@ Public Class frmCompres
     End Sub
 
     Private Sub btnRepeat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRepeat.Click
-        Dim intRepeatTo As Integer
-        Dim intRepeatValue As Integer
-        Dim intRepeatFrom As Integer
-        Dim intRepeatType As Integer
-        Dim intRepeatPeriode As Integer
-        Dim decRepeatIncrement As Decimal
+        Dim intMesInici As Integer
+        Dim intMesFinal As Integer
+        Dim intAnyInici As Integer
+        Dim intAnyFinal As Integer
+        Dim intInterval As Integer
+        Dim decIncrement As Decimal
 
         Recalcula()
-        If Not GetRangeRepeat(intRepeatTo, intRepeatValue, intRepeatFrom, intRepeatType, intRepeatPeriode, decRepeatIncrement) Then Exit Sub
+        If Not GetRangeRepeat(intMesInici, intMesFinal, intAnyInici, intAnyFinal, intInterval, decIncrement) Then Exit Sub
         ' The purchase itself is saved before the repeats. SaveRepeat then receives the stored
         ' purchase and the sale schedule chosen during Save.
         If Not Save() Then Exit Sub
-        If gEmpresa.SaveRepeat(intRepeatTo, intRepeatValue, intRepeatFrom, intRepeatType, intRepeatPeriode, decRepeatIncrement, Me.mCompra, TipusElement.Compra, Me.mVendaNumVenc, Me.mVendaPrimerVenc, Me.mVendaRestaVenc) Then
+        If gEmpresa.SaveRepeat(intMesInici, intMesFinal, intAnyInici, intAnyFinal, intInterval, decIncrement, Me.mCompra, TipusElement.Compra, Me.mVendaNumVenc, Me.mVendaPrimerVenc, Me.mVendaRestaVenc) Then
             Me.Close()
         End If
     End Sub

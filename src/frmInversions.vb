@@ -164,7 +164,7 @@ Public Class frmInversions
         Dim dImp, dImpIVA, dPen As Decimal
         Dim iAnys As Integer
         Dim row As DataGridViewRow
-        Dim arrArm() As Decimal
+        Dim arrAmortitzacio() As Decimal
         Dim i As Integer, acum, dPorcIVA As Decimal
 
         Try
@@ -214,17 +214,17 @@ Public Class frmInversions
             FlexGridAm.SuspendLayout()
 
             FlexGridAm.Rows.Clear()
-            ReDim arrArm(gPeriodes.Length - 1)
+            ReDim arrAmortitzacio(gPeriodes.Length - 1)
             i = cboPeriode.SelectedIndex
             If i > 11 Then
                 i += 1
             End If
-            CalculaAmortitzacio(CDec(txtImport.Text), i, iAnys, arrArm)
+            CalculaAmortitzacio(CDec(txtImport.Text), i, iAnys, arrAmortitzacio)
 
             ' The schedule is overwritten on every recalculation, so Save stores the one last
             ' shown.
             For i = 0 To mInversio.Amortitzacio.Saldos.Length - 1
-                mInversio.Amortitzacio.Saldos(i) = arrArm(i)
+                mInversio.Amortitzacio.Saldos(i) = arrAmortitzacio(i)
                 If mInversio.Amortitzacio.Saldos(i) <> 0 Then
                     row = FlexGridAm.Rows(FlexGridAm.Rows.Add)
                     row.Cells(0).Value = gPeriodesTextes(i)
@@ -255,7 +255,7 @@ Public Class frmInversions
     End Sub
 
     Private Sub lnkAdd_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkAdd.LinkClicked
-        Dim totPend As Integer
+        Dim Periode As Integer
         Dim Import, dpen As Decimal
 
 
@@ -266,11 +266,11 @@ Public Class frmInversions
             dpen = CDec(txtImportIVA.Text)
         End If
 
-        If GetSingleValue(Import, totPend, dpen) Then
+        If GetSingleValue(Import, Periode, dpen) Then
             With mInversio.Pagament
                 ' Adds to the existing amount, so two payments in the same period merge into one
                 ' row.
-                .Saldos(totPend) += Import
+                .Saldos(Periode) += Import
             End With
             Recalcula()
 

@@ -313,13 +313,13 @@ Public Class frmRecFin3
                                         ByVal PeriodeCancelacioTotal As Integer, _
                                         ByVal ComCancelacioParcial As Decimal)
 
-        Dim dec, decImportRestant, decComissio As Decimal
-        Dim decQuota, decQuotaScen As Decimal
-        Dim dec2 As Decimal
-        Dim dec1 As Decimal
+        Dim decInteresCarencia, decImportRestant, decComissio As Decimal
+        Dim decQuota, decQuotaActual As Decimal
+        Dim decParcial As Decimal
+        Dim decInteres As Decimal
         Dim decCapital As Decimal
         Dim decRestant As Decimal
-        Dim i, imes, mes, imesCar, mesCar, num1, iParcial, mesParcial As Integer
+        Dim i, iAny, mes, iAnyCar, mesCar, iMes, iParcial, mesParcial As Integer
         Dim NumQuotes, Interval As Integer
 
         Try
@@ -345,21 +345,21 @@ Public Class frmRecFin3
 
             'calcula la carencia
             If Carencia >= 12 Then
-                imesCar = Carencia \ 12
+                iAnyCar = Carencia \ 12
                 mesCar = Carencia Mod 12
             Else
-                imesCar = 0
+                iAnyCar = 0
                 mesCar = Carencia
             End If
 
-            ' The start is held as the month within the year (num1, 1 to 12) and the year number
-            ' (imes, from 1). A year slot such as 13 starts at month 1 of year 2.
+            ' The start is held as the month within the year (iMes, 1 to 12) and the year number
+            ' (iAny, from 1). A year slot such as 13 starts at month 1 of year 2.
             If PeriodeInici > 11 Then
-                num1 = 1
-                imes = PeriodeInici - 11
+                iMes = 1
+                iAny = PeriodeInici - 11
             Else
-                num1 = PeriodeInici + 1
-                imes = 1
+                iMes = PeriodeInici + 1
+                iAny = 1
 
             End If
 
@@ -369,26 +369,26 @@ Public Class frmRecFin3
                 ' 10,000 at 6% paid monthly gives 50.00.
                 For i = 1 To Carencia Step Interval
 
-                    num1 = num1 + Interval
-                    If num1 > 12 Then
-                        num1 = num1 - 12
-                        imes = imes + 1
+                    iMes = iMes + Interval
+                    If iMes > 12 Then
+                        iMes = iMes - 12
+                        iAny = iAny + 1
 
                     End If
 
-                    If imes = 1 Then
-                        mes = num1 - 1
+                    If iAny = 1 Then
+                        mes = iMes - 1
                     Else
-                        mes = 11 + imes
+                        mes = 11 + iAny
                     End If
 
 
                     'calcula la quota inicial
-                    dec = IPmt(Interes / 100 / QuotesAny, 1, NumQuotes, decCapital) * -1
-                    dec = Math.Round(dec, 2)
+                    decInteresCarencia = IPmt(Interes / 100 / QuotesAny, 1, NumQuotes, decCapital) * -1
+                    decInteresCarencia = Math.Round(decInteresCarencia, 2)
 
-                    decInteressos(mes) = dec
-                    decQuotes(mes) = dec
+                    decInteressos(mes) = decInteresCarencia
+                    decQuotes(mes) = decInteresCarencia
 
                 Next i
             End If
@@ -396,19 +396,19 @@ Public Class frmRecFin3
             ' The repayment loop restarts from the start period, moved forward by the grace
             ' period.
             If PeriodeInici > 11 Then
-                num1 = 1
-                imes = PeriodeInici - 11
+                iMes = 1
+                iAny = PeriodeInici - 11
             Else
-                num1 = PeriodeInici + 1
-                imes = 1
+                iMes = PeriodeInici + 1
+                iAny = 1
 
             End If
 
-            imes = imes + imesCar
-            num1 = num1 + mesCar
-            If num1 > 12 Then
-                num1 = num1 - 12
-                imes = imes + 1
+            iAny = iAny + iAnyCar
+            iMes = iMes + mesCar
+            If iMes > 12 Then
+                iMes = iMes - 12
+                iAny = iAny + 1
 
             End If
 
@@ -416,42 +416,42 @@ Public Class frmRecFin3
 
             For i = 0 To NumQuotes - 1
 
-                decQuotaScen = decQuota
+                decQuotaActual = decQuota
 
-                num1 = num1 + Interval
-                If num1 > 12 Then
-                    num1 = num1 - 12
-                    imes = imes + 1
+                iMes = iMes + Interval
+                If iMes > 12 Then
+                    iMes = iMes - 12
+                    iAny = iAny + 1
 
                 End If
 
                 'calcul fi anys limit
-                If imes > 6 Then Exit Sub
+                If iAny > 6 Then Exit Sub
 
                 ' After a partial repayment, decCapital is a new loan over the instalments left
                 ' from iParcial on.
-                dec1 = IPmt(Interes / 100 / QuotesAny, i + 1 - iParcial, NumQuotes - iParcial, decCapital) * -1
-                dec1 = Math.Round(dec1, 2)
+                decInteres = IPmt(Interes / 100 / QuotesAny, i + 1 - iParcial, NumQuotes - iParcial, decCapital) * -1
+                decInteres = Math.Round(decInteres, 2)
 
                 'ajust quota final
-                If (decImportRestant + (decQuotaScen - dec1)) <> Import And i = NumQuotes - 1 Then
-                    decQuotaScen = Import - decImportRestant + dec1
+                If (decImportRestant + (decQuotaActual - decInteres)) <> Import And i = NumQuotes - 1 Then
+                    decQuotaActual = Import - decImportRestant + decInteres
                 End If
-                decImportRestant = decImportRestant + (decQuotaScen - dec1)
+                decImportRestant = decImportRestant + (decQuotaActual - decInteres)
 
                 ' Slots 0 to 11 hold the months of the first year, and slot 11 plus the year
                 ' number holds each later year, so slot 12 is never written here. A second-year
                 ' instalment lands in 13.
-                If imes = 1 Then
-                    mes = num1 - 1
+                If iAny = 1 Then
+                    mes = iMes - 1
                 Else
-                    mes = 11 + imes
+                    mes = 11 + iAny
                 End If
 
                 ' This adds rather than assigns, because a yearly slot collects every instalment
                 ' that falls in that year.
-                decQuotes(mes) = decQuotes(mes) + decQuotaScen
-                decInteressos(mes) = decInteressos(mes) + dec1
+                decQuotes(mes) = decQuotes(mes) + decQuotaActual
+                decInteressos(mes) = decInteressos(mes) + decInteres
 
                 'comissio de total
                 If mes = PeriodeCancelacioTotal - 1 Then
@@ -465,19 +465,19 @@ Public Class frmRecFin3
                 End If
 
                 'comissio parcial
-                dec2 = mRecursFinancer.CancelacioParcial.Saldos(mes)
+                decParcial = mRecursFinancer.CancelacioParcial.Saldos(mes)
                 ' A partial repayment replaces the first instalment of its slot (a yearly slot
                 ' holds several) and adds its fee to interest. It then swaps this instalment's
                 ' capital for the repaid amount net of this instalment's interest and the fee. The
                 ' instalment is recomputed over the instalments still due.
-                If dec2 <> 0 And mes <> mesParcial Then
+                If decParcial <> 0 And mes <> mesParcial Then
                     mesParcial = mes
-                    decQuotes(mes) = decQuotes(mes) - decQuotaScen + dec2
-                    decComissio = Math.Round((dec2 * ComCancelacioParcial) / 100, 2)
+                    decQuotes(mes) = decQuotes(mes) - decQuotaActual + decParcial
+                    decComissio = Math.Round((decParcial * ComCancelacioParcial) / 100, 2)
                     decInteressos(mes) = decInteressos(mes) + decComissio
 
-                    decImportRestant = decImportRestant - (decQuotaScen - dec1)
-                    decImportRestant = decImportRestant + Math.Round(dec2 - dec1 - decComissio, 2)
+                    decImportRestant = decImportRestant - (decQuotaActual - decInteres)
+                    decImportRestant = decImportRestant + Math.Round(decParcial - decInteres - decComissio, 2)
 
                     ' From here on decCapital and decQuota describe the balance still owed, so
                     ' later interest and instalments follow the reduced debt.

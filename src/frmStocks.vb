@@ -1,7 +1,7 @@
 Public Class frmStocks
 
     Dim mStock As clsStock
-    Private Sub frmRecFin5_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmStocks_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' Enter moves focus to the next control instead of submitting; the form sees the key
             ' first because KeyPreview is on.
@@ -24,7 +24,7 @@ Public Class frmStocks
 
 
     End Sub
-    Private Sub frmRecFin5_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmStocks_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
         Try
             ' Indexes 12 to 17 must match the Saldos indexes used in load and save, so each label

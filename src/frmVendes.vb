@@ -227,13 +227,13 @@ Public Class frmVendes
 
     Private Sub btnRepeat_Click(sender As System.Object, e As System.EventArgs) Handles btnRepeat.Click
         Recalcula()
-        Dim Import As Decimal
-        Dim AnyActual As Integer, MesInici As Integer, MesFi As Integer, AnyInici As Integer, AnyFi As Integer
-        If Not GetRangeRepeat(AnyFi, AnyInici, MesInici, AnyActual, MesFi, Import) Then Exit Sub
+        Dim Increment As Decimal
+        Dim MesInici As Integer, MesFinal As Integer, AnyInici As Integer, AnyFinal As Integer, Interval As Integer
+        If Not GetRangeRepeat(MesInici, MesFinal, AnyInici, AnyFinal, Interval, Increment) Then Exit Sub
 
         'Guardem el registre actual
         If Save() Then
-            If gEmpresa.SaveRepeat(AnyFi, AnyInici, MesInici, AnyActual, MesFi, Import, mVenda, TipusElement.Venda, 0, 0, 0) Then
+            If gEmpresa.SaveRepeat(MesInici, MesFinal, AnyInici, AnyFinal, Interval, Increment, mVenda, TipusElement.Venda, 0, 0, 0) Then
                 Me.Close()
             End If
         End If
