@@ -119,9 +119,6 @@ Public Class clsEmpresa
 
     Private Sub LoadData()
 
-        Dim xmlNode As Xml.XmlElement
-        Dim xmlNodeChild As Xml.XmlElement
-        Dim MAtr As Object
         Try
             Saldos = RootNode("Saldos")
             Inversions = RootNode("Inversions")
@@ -133,10 +130,6 @@ Public Class clsEmpresa
             Stock = RootNode("Stock")
         Catch ex As Exception
             ErrorControl(ex)
-        Finally
-            xmlNodeChild = Nothing
-            xmlNode = Nothing
-            MAtr = Nothing
         End Try
 
     End Sub
@@ -430,16 +423,14 @@ Public Class clsEmpresa
 
     Public Function GetImpostSocietats(ByVal Benefici As Decimal) As Decimal
 
-        Dim DBenefici As Decimal
         If gEmpresa.TipusEmpresa = TipusEmpresa.Personajuridica Then
             GetImpostSocietats = gEmpresa.ImpostSocietats
         Else
-            DBenefici = Benefici
-            If DBenefici < 17707.2D Then
+            If Benefici < 17707.2D Then
                 GetImpostSocietats = 24
-            ElseIf DBenefici < 33007.2D Then
+            ElseIf Benefici < 33007.2D Then
                 GetImpostSocietats = 28
-            ElseIf DBenefici < 53401.2D Then
+            ElseIf Benefici < 53401.2D Then
                 GetImpostSocietats = 37
             Else
                 GetImpostSocietats = 43
@@ -476,21 +467,15 @@ Public Class clsEmpresa
                 intF = MAXIMSMESOS - 1
             End If
 
-            Dim c As Integer, u As Integer, a As Integer
-            Dim anyc As Integer
+            Dim c As Integer, u As Integer
             Dim AnyO As Integer
 
             ReDim Mostres(MAXIMSMESOS - 1)
             AnyO = intI \ 12
             For c = intI To intF Step Intervals
-                a = ((c + 1) Mod 12)
-                If a = 0 Then
-                    a = 12
-                End If
                 If (c \ 12) <> AnyO Then
                     I = Increment
                 End If
-                anyc = a
                 AnyO = c \ 12
                 Mostres(c).Valor = True
                 If I <> 0 Then
@@ -544,8 +529,7 @@ Public Class clsEmpresa
                             If Not cRepeticio Is Nothing Then
                                 cRepeticio.Save(VendaNumRebuts, VendaMesosPrimer, VendaMesosResta)
                             End If
-                            Dim MGuid As Guid = Guid.NewGuid
-                            cRepeticio = New clsCompra(MGuid.ToString)
+                            cRepeticio = New clsCompra(Guid.NewGuid.ToString)
                         End If
                         With cRepeticio
                             .Descripcio = Compra.Descripcio
@@ -627,8 +611,7 @@ Public Class clsEmpresa
                             If Not vRepeticio Is Nothing Then
                                 vRepeticio.Save()
                             End If
-                            Dim MGuid As Guid = Guid.NewGuid
-                            vRepeticio = New clsVenda(MGuid.ToString)
+                            vRepeticio = New clsVenda(Guid.NewGuid.ToString)
                         End If
                         With vRepeticio
                             .Descripcio = Venda.Descripcio

@@ -1,8 +1,6 @@
 Public Class clsPlaTresoreria
     Inherits clsInforme
 
-    Private mPolissa As clsCalculPolissa
-
 
     Public Sub New(ByVal XML As String)
         ' call the base constructor
@@ -21,7 +19,7 @@ Public Class clsPlaTresoreria
 
     Private Sub clsPlaTresoreria_GetSaldoLinia(ByVal Linia As String, ByVal Periode As Integer, ByRef Saldo As Decimal) Handles MyBase.GetSaldoLinia
         ' Obtenim els saldos de DBCSA que no es poden treure d'un informe 
-        Dim lPeriode As Integer, mEstudi As clsCalculPolissa
+        Dim lPeriode As Integer
 
         ' Mid from position 2 drops the first character, so "L18" matches "18". A line with no
         ' branch here, "17" included, leaves Saldo as passed in.
@@ -93,9 +91,6 @@ Public Class clsPlaTresoreria
 
         End If
 
-        mPolissa = Nothing
-        mEstudi = Nothing
-
     End Sub
 
     ''' <summary>
@@ -160,7 +155,7 @@ Public Class clsPlaTresoreria
     Private Function GetPagamentIVA(ByVal Periode As Integer, Optional ByVal Net As Boolean = False) As Decimal
         Dim Dada As Decimal, PeriodeIni As Integer, Periodefi As Integer, Anterior As Integer
         Dim lPeriode As Integer
-        Dim Comptes As Xml.XmlNodeList, Node As Xml.XmlElement
+        Dim Node As Xml.XmlElement
 
 
         Try
@@ -236,7 +231,6 @@ Public Class clsPlaTresoreria
         Catch ex As Exception
             ErrorControl(ex)
         Finally
-            Comptes = Nothing
             Node = Nothing
         End Try
 

@@ -59,8 +59,7 @@ Public Class frmAltresDespeses
         InitializeComponent()
 
 
-        Dim Id As String = System.Guid.NewGuid().ToString
-        mAltraDespesa = New clsAltraDespesa(Id)
+        mAltraDespesa = New clsAltraDespesa(System.Guid.NewGuid().ToString)
 
 
     End Sub
@@ -219,8 +218,8 @@ Public Class frmAltresDespeses
     End Sub
 
     Private Sub RepartirImport(ByVal Import As Decimal, ByVal MI As Integer, ByVal MF As Integer, ByVal AI As Integer, ByVal AF As Integer, ByVal INC As Decimal)
-        Dim i As Integer, IMany As Integer
-        Dim Imp As Decimal, MMi As Integer
+        Dim i As Integer
+        Dim Imp As Decimal
         Dim FI As Integer, FF As Integer, p As Integer, [Imports](MAXIMSMESOS - 1) As Decimal
 
 
@@ -238,8 +237,6 @@ Public Class frmAltresDespeses
         End If
 
         For i = FI To FF
-            MMi = (i + 1) Mod 12
-            If MMi = 0 Then MMi = 12
             [Imports](i) = Import
         Next i
 

@@ -72,11 +72,9 @@ Public Class frmCompres
         ' Aquesta crida és obligatòria pel dissenyador.
         InitializeComponent()
         ' Afegiu el codi d’inicialització després de la crida a InitializeComponent().
-        Dim sID As String
         ' A new purchase gets a fresh GUID as its id. Repetition is offered only in this
         ' constructor.
-        sID = System.Guid.NewGuid.ToString
-        Me.mCompra = New clsCompra(sID)
+        Me.mCompra = New clsCompra(System.Guid.NewGuid.ToString)
         'repetició
         Me.btnRepeat.Enabled = True
     End Sub

@@ -91,9 +91,7 @@ Public Class frmInversions
         InitializeComponent()
 
         ' Afegeix qualsevol inicialització després de la crida a InitializeComponent().
-        Dim EntityID As String = Guid.NewGuid.ToString
-
-        mInversio = New clsInversio(EntityID)
+        mInversio = New clsInversio(Guid.NewGuid.ToString)
 
     End Sub
 
@@ -104,10 +102,7 @@ Public Class frmInversions
     End Sub
 
     Private Sub btnNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNew.Click
-        Dim inv As clsInversio
         Dim fi As Integer
-
-        inv = mInversio
 
         ' Refreshes txtImportIVA and the grids from the current inputs before they are checked and
         ' saved.
@@ -118,13 +113,13 @@ Public Class frmInversions
             Exit Sub
         End If
 
-        If Not ImportIgual(CDec(txtImportIVA.Text), inv.Pagament) Then
+        If Not ImportIgual(CDec(txtImportIVA.Text), mInversio.Pagament) Then
             If MsgBox("Els pagaments no corresponen al total (IVA inclòs). Vol desar-ho igualment?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.No Then
                 Exit Sub
             End If
         End If
 
-        With inv
+        With mInversio
             .Descripcio = txtDescripcio.Text
             .AnysAmortitzacio = CInt(Val(txtAnys.Text))
             .Tipus = cboTipus.SelectedIndex
@@ -161,7 +156,7 @@ Public Class frmInversions
 
 
     Private Sub Recalcula(Optional ByVal Force As Boolean = False)
-        Dim dImp, dImpIVA, dPen As Decimal
+        Dim dImp, dPen As Decimal
         Dim iAnys As Integer
         Dim row As DataGridViewRow
         Dim arrAmortitzacio() As Decimal

@@ -20,10 +20,8 @@ Public Class frmRecFin01
         InitializeComponent()
 
         ' Agregue cualquier inicialización después de la llamada a InitializeComponent().
-        Dim g As System.Guid
-        g = System.Guid.NewGuid
         ' Each new resource gets a fresh GUID string as its key.
-        mRecursFinancer = New clsRecursFinancer(g.ToString, Tipus)
+        mRecursFinancer = New clsRecursFinancer(System.Guid.NewGuid.ToString, Tipus)
         mRecursFinancer.Tipus = Tipus
     End Sub
     Sub New(ByVal Elem As XmlElement)

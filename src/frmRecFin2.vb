@@ -13,9 +13,7 @@ Public Class frmRecFin2
     Public Sub New()
         InitializeComponent()
 
-        Dim id As String = System.Guid.NewGuid.ToString
-
-        mRecursFinancer = New clsRecursFinancer(id, 2)
+        mRecursFinancer = New clsRecursFinancer(System.Guid.NewGuid.ToString, 2)
         mRecursFinancer.Tipus = 2
     End Sub
 
@@ -165,7 +163,6 @@ Public Class frmRecFin2
     End Sub
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
-        Dim rec As clsRecursFinancer = mRecursFinancer
         Dim i As Integer
 
         ' Reformats txtValor first, turning non-numeric text into 0, so the check and CDec below
@@ -175,20 +172,20 @@ Public Class frmRecFin2
         If txtDescripcio.Text = "" Then
             MsgBox("Ha d'omplir la descripció per desar l'inversió.", MsgBoxStyle.Exclamation)
             Exit Sub
-        ElseIf Not ImportIgual(txtValor.Text, rec.Pagament) Then
+        ElseIf Not ImportIgual(txtValor.Text, mRecursFinancer.Pagament) Then
             If MsgBox("Les devolucions no corresponen al total del préstec. Vol desar-ho igualment?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.No Then Exit Sub
         End If
 
-        rec.Descripcio = txtDescripcio.Text
+        mRecursFinancer.Descripcio = txtDescripcio.Text
 
         ' Zero years, interest and instalments per year mark the loan as interest-free.
-        rec.Anys = 0
-        rec.InteresAnual = 0
-        rec.QuotesAny = 0
+        mRecursFinancer.Anys = 0
+        mRecursFinancer.InteresAnual = 0
+        mRecursFinancer.QuotesAny = 0
 
         'Descartem els valors anteriors
-        rec.Cobrament.Clear()
-        rec.ValorEntrada.Clear()
+        mRecursFinancer.Cobrament.Clear()
+        mRecursFinancer.ValorEntrada.Clear()
 
         i = cboPeriode.SelectedIndex
         ' Reverses the skip of index 12: combo position 12 maps to period 13.
@@ -196,12 +193,11 @@ Public Class frmRecFin2
 
         ' Cobrament and ValorEntrada were just cleared, so only the selected entry period holds
         ' the loan amount.
-        rec.Cobrament.Saldos(i) = CDec(txtValor.Text)
-        rec.ValorEntrada.Saldos(i) = CDec(txtValor.Text)
+        mRecursFinancer.Cobrament.Saldos(i) = CDec(txtValor.Text)
+        mRecursFinancer.ValorEntrada.Saldos(i) = CDec(txtValor.Text)
 
-        rec.Save()
+        mRecursFinancer.Save()
         Me.Close()
-        rec = Nothing
     End Sub
 
     Private Sub txtValor_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtValor.Validated

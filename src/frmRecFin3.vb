@@ -15,10 +15,7 @@ Public Class frmRecFin3
         ' This call is required by the Windows Form Designer.
         InitializeComponent()
         ' A new GUID gives each new loan a unique name.
-        Dim strNom As String = System.Guid.NewGuid.ToString
-
-
-        mRecursFinancer = New clsRecursFinancer(strNom, 3)
+        mRecursFinancer = New clsRecursFinancer(System.Guid.NewGuid.ToString, 3)
         mRecursFinancer.Tipus = 3
     End Sub
 
@@ -196,9 +193,9 @@ Public Class frmRecFin3
 
                         Row = .Rows(FlexGrid.Rows.Add)
                         Row.Cells(0).Value = gPeriodesTextes(i)
-                        decImport = CDec(mRecursFinancer.Pagament.Saldos(i))
+                        decImport = mRecursFinancer.Pagament.Saldos(i)
                         Row.Cells(1).Value = Format(decImport, "#,##0.#0")
-                        Row.Cells(2).Value = Format(CDec(mRecursFinancer.Interessos.Saldos(i)), "#,##0.#0")
+                        Row.Cells(2).Value = Format(mRecursFinancer.Interessos.Saldos(i), "#,##0.#0")
 
                         'si no hi ha retorn de capital
                         If mRecursFinancer.RetornCapital.Saldos(i) = 0 Then

@@ -14,10 +14,8 @@ Public Class frmRecFin4
         ' Llamada necesaria para diseñador.
         InitializeComponent()
         ' Agregue cualquier inicialización después de la llamada a InitializeComponent().
-        Dim sGuid As String
-        sGuid = System.Guid.NewGuid.ToString
         ' New entries get a fresh GUID and type 4.
-        mRecursFinancer = New clsRecursFinancer(sGuid, 4)
+        mRecursFinancer = New clsRecursFinancer(System.Guid.NewGuid.ToString, 4)
         mRecursFinancer.Tipus = 4
     End Sub
 
@@ -163,7 +161,6 @@ Public Class frmRecFin4
     End Sub
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
 
-        Dim rf As clsRecursFinancer = Me.mRecursFinancer
         Dim iPeriode As Integer
         ' Recalcula rewrites txtValor as a number, with 0 for non-numeric text, so the CDec calls
         ' below can parse it.
@@ -173,29 +170,28 @@ Public Class frmRecFin4
             Exit Sub
         End If
 
-        If Not modMain.ImportIgual(CDec(txtValor.Text), rf.Cobrament) Then
+        If Not modMain.ImportIgual(CDec(txtValor.Text), Me.mRecursFinancer.Cobrament) Then
             If MsgBox("les devolucions no corresponen al total de la sortida monetària. Vol desar-ho igualment?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.No Then
                 Exit Sub
             End If
         End If
-        rf.Descripcio = Me.txtDescripcio.Text
-        rf.Anys = 0
-        rf.InteresAnual = 0
-        rf.QuotesAny = 0
+        Me.mRecursFinancer.Descripcio = Me.txtDescripcio.Text
+        Me.mRecursFinancer.Anys = 0
+        Me.mRecursFinancer.InteresAnual = 0
+        Me.mRecursFinancer.QuotesAny = 0
         ' Clearing first leaves the payment in only the selected period.
-        rf.Pagament.Clear()
-        rf.ValorSortida.Clear()
+        Me.mRecursFinancer.Pagament.Clear()
+        Me.mRecursFinancer.ValorSortida.Clear()
 
         ' Combo entries skip period 12, so combo indexes above 11 sit one below the period index;
         ' for example combo 12 is saved as period 13. Load applies the reverse shift.
         iPeriode = Me.cboPeriode.SelectedIndex
         If iPeriode > 11 Then iPeriode = iPeriode + 1
-        rf.Pagament.Saldos(iPeriode) = CDec(txtValor.Text)
-        rf.ValorSortida.Saldos(iPeriode) = CDec(txtValor.Text)
+        Me.mRecursFinancer.Pagament.Saldos(iPeriode) = CDec(txtValor.Text)
+        Me.mRecursFinancer.ValorSortida.Saldos(iPeriode) = CDec(txtValor.Text)
 
-        rf.Save()
+        Me.mRecursFinancer.Save()
         Me.Close()
-        rf = Nothing
     End Sub
 
     Private Sub txtValor_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtValor.Validated

@@ -161,9 +161,7 @@ Public Class frmRecursosHumans
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
-        Dim Id As String = System.Guid.NewGuid().ToString()
-
-        mRecursHuma = New clsRecursHuma(Id)
+        mRecursHuma = New clsRecursHuma(System.Guid.NewGuid().ToString())
 
 
     End Sub

@@ -16,8 +16,7 @@ Public Class frmStocks
         ' With no saved stock node, a new record is created under a fresh Guid; otherwise only the
         ' first child node is loaded.
         If gEmpresa.Stock.ChildNodes.Count = 0 Then
-            Dim lGuid As String = System.Guid.NewGuid.ToString
-            mStock = New clsStock(lGuid)
+            mStock = New clsStock(System.Guid.NewGuid.ToString)
         Else
             mStock = New clsStock(gEmpresa.Stock.FirstChild)
         End If
@@ -52,7 +51,6 @@ Public Class frmStocks
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
 
         Dim i As Integer
-        Dim lStock As clsStock = mStock
         With mStock
 
             .Stock.Saldos(11) = CDec(txtAny1.Text)
@@ -78,10 +76,9 @@ Public Class frmStocks
 
         End With
 
-        lStock.Save()
+        mStock.Save()
 
         Me.Close()
-        lStock = Nothing
     End Sub
 
 

@@ -77,8 +77,7 @@ Public Class frmVendes
         InitializeComponent()
 
         ' Agregue cualquier inicialización después de la llamada a InitializeComponent().
-        Dim Id As String = System.Guid.NewGuid.ToString
-        mVenda = New clsVenda(Id)
+        mVenda = New clsVenda(System.Guid.NewGuid.ToString)
         btnRepeat.Enabled = True
     End Sub
     Public Sub New(ByVal Elem As Xml.XmlElement)
@@ -189,9 +188,8 @@ Public Class frmVendes
         Recalcula()
     End Sub
     Private Function Save() As Boolean
-        Dim Venda As clsVenda = mVenda
         Dim Pos As Int32
-        With Venda
+        With mVenda
             If txtDescripcio.Text = "" Then
                 MsgBox("Ha d'omplir la descripció per desar la Venda.", MsgBoxStyle.Exclamation)
                 Exit Function

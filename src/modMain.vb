@@ -276,8 +276,7 @@ TornaAobrir:
             xmlRoot.AppendChild(Child)
 
             Child = xmlConfig.CreateElement("RecarrecEquivalencia")
-            ' Converting False to String writes "False".
-            Child.InnerText = CType(False, String)
+            Child.InnerText = "False"
             xmlRoot.AppendChild(Child)
 
             Child = xmlConfig.CreateElement("IVA1")
@@ -457,7 +456,7 @@ TornaAobrir:
     Public Function FormatNumericField(ByVal Value As String, ByVal Decimals As Integer) As String
         Dim Mascara As String
         Try
-            If Value = "" Then Value = CType(0, String)
+            If Value = "" Then Value = "0"
             ' Text with dots but no comma is taken as using a dot decimal point, so "1.5" becomes
             ' "1,5"; text with both, such as "1.234,5", is left unchanged.
             If Value.Contains(".") And Not Value.Contains(",") Then
@@ -531,8 +530,8 @@ TornaAobrir:
                     gPeriodesTextesNoAny(i) = CType(gEmpresa.Anyinici - (4 - i), String)
                 Else
                     ' Slots are labelled T1 to T18.
-                    gPeriodesTextes(i) = "T" & CType((i + 1), String)
-                    gPeriodesTextesNoAny(i) = "T" & CType((i + 1), String)
+                    gPeriodesTextes(i) = "T" & (i + 1)
+                    gPeriodesTextesNoAny(i) = "T" & (i + 1)
                 End If
             Next
         End If
