@@ -60,14 +60,14 @@ Public Class frmCobramentsVenda
         Me.Close()
     End Sub
     Private Sub ActualitzaVenciments()
-        Dim ll As String
+        Dim Venciments As String
         ' Due days count 30 per month. With 3 payments, first deferred 1 month and the rest 2, the
         ' label reads 30, 90, 150. The text is converted to numbers implicitly.
-        ll = "Venciments: " & 30 * txtMPrimer.Text
+        Venciments = "Venciments: " & 30 * txtMPrimer.Text
         ' One payment shows only the first day; each later payment adds its offset to the first.
         For i As Integer = 1 To txtNumero.Text - 1
-            ll &= ", " & (30 * txtMPrimer.Text) + (30 * txtMResta.Text * i)
+            Venciments &= ", " & (30 * txtMPrimer.Text) + (30 * txtMResta.Text * i)
         Next
-        lblVenciments.Text = ll & " dies."
+        lblVenciments.Text = Venciments & " dies."
     End Sub
 End Class

@@ -14,7 +14,7 @@ Public Class frmValorRepetir
 
         ' Empty or non-numeric text becomes 0 so the CDec below cannot fail.
         If Not IsNumeric(txtIncrement.Text) Then
-            txtIncrement.Text = CStr(0)
+            txtIncrement.Text = "0"
         Else
             txtIncrement.Text = FormatNumericField(txtIncrement.Text, 2)
         End If
@@ -40,7 +40,7 @@ Public Class frmValorRepetir
     End Sub
 
 
-    Private Sub frmValorRepartir_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmValorRepetir_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Dim i As Integer
 
         cboMesFinal.Items.Add("-")
