@@ -719,7 +719,7 @@ Public Class clsPrint
                 If gEmpresa.Mode <> ModeVisual.Avançat And l > 12 Then Exit For
                 i = 155 + (80 * (l - 12))
                 g.DrawString(gPeriodesTextes(l).Replace(" ", vbNewLine), NormalFontBold, Brushes.Black, i, m + Interline)
-                Valor = 0 : IVA = 0 : Pagament = 0
+                Valor = 0 : IVA = 0 : ValorTotal = 0 : Pagament = 0
                 For Each Element In gEmpresa.Compres.ChildNodes
                     Compra = New clsCompra(Element)
                     Valor += Compra.Valor.Saldos(l)
@@ -841,7 +841,7 @@ Public Class clsPrint
                 If gEmpresa.Mode <> ModeVisual.Avançat And k > 12 Then Exit For
                 i = 155 + (80 * (k - 12))
                 g.DrawString(gPeriodesTextes(k).Replace(" ", vbNewLine), NormalFontBold, Brushes.Black, i, m + Interline)
-                Valor = 0 : IVA = 0 : Cobrament = 0
+                Valor = 0 : IVA = 0 : Cobrament = 0 : ValorTotal = 0
                 For Each Element In gEmpresa.Vendes.ChildNodes
                     Venda = New clsVenda(Element)
                     Valor += Venda.Valor.Saldos(k)
